@@ -1,0 +1,56 @@
+Partial Class frmPacientes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReportePacientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportDataBase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuElegirIdioma As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuConfigurarPuerto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStript1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuLimpiarCampos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdGuardarLecturas As System.Windows.Forms.Button
+    Friend WithEvents panelLectura1 As System.Windows.Forms.Panel
+    Friend WithEvents picPre1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picPost1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents lblHoraPre1 As System.Windows.Forms.Label
+    Friend WithEvents lblHoraPost1 As System.Windows.Forms.Label
+    Friend WithEvents cmdAddPre1 As System.Windows.Forms.Button
+    Friend WithEvents cmdQuitPre1 As System.Windows.Forms.Button
+    Friend WithEvents cmdQuitPost1 As System.Windows.Forms.Button
+    Friend WithEvents cmdAddPost1 As System.Windows.Forms.Button
+    Friend WithEvents mnuEscaneos As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuEscaneoFosas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEscaneoTotal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEscaneoCervical As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEscaneoLumbar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNeuroCalometro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents panelLectura2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdQuitPost2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAddPost2 As System.Windows.Forms.Button
+    Friend WithEvents cmdQuitPre2 As System.Windows.Forms.Button
+    Friend WithEvents cmdAddPre2 As System.Windows.Forms.Button
+    Friend WithEvents lblHoraPost2 As System.Windows.Forms.Label
+    Friend WithEvents lblHoraPre2 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents picPre2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picPost2 As System.Windows.Forms.PictureBox
+    Friend WithEvents panelLectura3 As System.Windows.Forms.Panel
+    Friend WithEvents cmdQuitPost3 As System.Windows.Forms.Button
+    Friend WithEvents cmdAddPost3 As System.Windows.Forms.Button
+    Friend WithEvents cmdQuitPre3 As System.Windows.Forms.Button
+    Friend WithEvents cmdAddPre3 As System.Windows.Forms.Button
+    Friend WithEvents lblHoraPost3 As System.Windows.Forms.Label
+    Friend WithEvents lblHoraPre3 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents picPre3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picPost3 As System.Windows.Forms.PictureBox
+    Friend WithEvents panelLectura4 As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmPacientes
+    Inherits System.Windows.Forms.Form
+
+End Class
