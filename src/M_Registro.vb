@@ -515,9 +515,9 @@ Module M_Registro
                 Dim FechaLic As Date = Convert.ToDateTime(ServidorWeb.obtengofecha(Codin))
                 Dim FechaServer As Date = Convert.ToDateTime(ServidorWeb.fechaservidor("FECHA"))
                 Dim FechaExpira As Date = Convert.ToDateTime(ServidorWeb.fechaexpira(Codin))
-                Dim JFVENC As String = FECHAJULIANA(Year(FechaExpira), Month(FechaExpira), Day(FechaExpira), 0)
-                Dim JFNOW As String = FECHAJULIANA(Year(FechaServer), Month(FechaServer), Day(FechaServer), 0)
-                Dim JFHOY As String = FECHAJULIANA(Year(Now), Month(Now), Day(Now), 0)
+                Dim JFVENC As String = FECHAJULIANA(Year(FechaExpira), Month(FechaExpira), DateAndTime.Day(FechaExpira), 0)
+                Dim JFNOW As String = FECHAJULIANA(Year(FechaServer), Month(FechaServer), DateAndTime.Day(FechaServer), 0)
+                Dim JFHOY As String = FECHAJULIANA(Year(Now), Month(Now), DateAndTime.Day(Now), 0)
                 If JFNOW = JFHOY Then
                     If CInt(JFVENC) > CInt(JFHOY) Then
                         PeriodoVencido = False
@@ -528,7 +528,7 @@ Module M_Registro
                 Else
 
                     code_FECHAINSTALACION(JFNOW)
-                    FechaInstalacion = code_FECHA(Day(FechaServer) & "/" & Month(FechaServer) & "/" & Year(FechaServer))
+                    FechaInstalacion = code_FECHA(DateAndTime.Day(FechaServer) & "/" & Month(FechaServer) & "/" & Year(FechaServer))
 
                     If CInt(JFVENC) > CInt(JFHOY) Then
                         PeriodoVencido = False
@@ -541,10 +541,10 @@ Module M_Registro
                 SaveSetting(My.Application.Info.Title, "DiasLicencia", "DiasLicencia", "30")
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\DALSATIX", "DiasLicencia", "30")
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\DALSATIX", "Expira", FechaExpira)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\DALSATIX", "Licencia", Day(FechaLic) & "/" & Month(FechaLic) & "/" & Year(FechaLic))
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\DALSATIX", "Licencia", DateAndTime.Day(FechaLic) & "/" & Month(FechaLic) & "/" & Year(FechaLic))
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\DALSATIX", "Tipo", "TRIAL")
                 SaveSetting(My.Application.Info.Title, "Expira", "Expira", FechaExpira)
-                SaveSetting(My.Application.Info.Title, "Licencia", "Licencia", Day(FechaLic) & "/" & Month(FechaLic) & "/" & Year(FechaLic))
+                SaveSetting(My.Application.Info.Title, "Licencia", "Licencia", DateAndTime.Day(FechaLic) & "/" & Month(FechaLic) & "/" & Year(FechaLic))
                 SaveSetting(My.Application.Info.Title, "Tipo", "Tipo", "TRIAL")
             End If
 
@@ -557,10 +557,10 @@ Module M_Registro
 
             Else
                 Dim FechaLic As Date = Convert.ToDateTime(FechaL)
-                Dim FechaServer As Date = Convert.ToDateTime(Day(Now) & "/" & Month(Now) & "/" & Year(Now))
+                Dim FechaServer As Date = Convert.ToDateTime(DateAndTime.Day(Now) & "/" & Month(Now) & "/" & Year(Now))
                 Dim FechaExpira As Date = Convert.ToDateTime(Venc)
-                Dim JFVENC As String = FECHAJULIANA(Year(FechaExpira), Month(FechaExpira), Day(FechaExpira), 0)
-                Dim JFHOY As String = FECHAJULIANA(Year(FechaServer), Month(FechaServer), Day(FechaServer), 0)
+                Dim JFVENC As String = FECHAJULIANA(Year(FechaExpira), Month(FechaExpira), DateAndTime.Day(FechaExpira), 0)
+                Dim JFHOY As String = FECHAJULIANA(Year(FechaServer), Month(FechaServer), DateAndTime.Day(FechaServer), 0)
 
 
                 If CInt(Dias) = 0 Then

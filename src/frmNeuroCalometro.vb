@@ -1,4 +1,3 @@
-Imports TD500v3.My
 Imports System.Globalization
 Imports System.Math
 

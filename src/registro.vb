@@ -18,14 +18,14 @@ Public Class registro
                 fechaserver = Convert.ToDateTime(ServidorWeb.fechaservidor("FECHA"))
                 ' Only year, month and day are passed on, so any time of day in the server value
                 ' is dropped.
-                fecha_juliana = FECHAJULIANA(Year(fechaserver), Month(fechaserver), Day(fechaserver), 0)
+                fecha_juliana = FECHAJULIANA(Year(fechaserver), Month(fechaserver), DateAndTime.Day(fechaserver), 0)
             Else
                 fecha_juliana = fechainternet("Argentina")
             End If
             code_FECHAINSTALACION(fecha_juliana)
             ' Uses the local clock, not the server date fetched above, and has no zero padding:
             ' day 5 and month 3 give "5/3/" followed by the four-digit year.
-            FechaInstalacion = code_FECHA(Day(Now) & "/" & Month(Now) & "/" & Year(Now))
+            FechaInstalacion = code_FECHA(DateAndTime.Day(Now) & "/" & Month(Now) & "/" & Year(Now))
             Dim frmActivar As New Activar
             ' This form is only hidden while Activar runs modally; nothing here shows or closes it
             ' again after the dialog returns.
