@@ -84,7 +84,7 @@ Public Class frmPuertoCOM
         ' The reply's eighth comma-separated field (index 7) decides which message is shown.
         Dim resultado As String = Split(stringReturn, ",")(7)
         If resultado = "00496" Then
-            MsgBox(My.Resources.Recurso.Dispositivo_no_compatible, MsgBoxStyle.Information)
+            MsgBox(My.Resources.Recurso.Dispositivo_conectado_en & " " & portCOM.PortName, MsgBoxStyle.Information)
         Else
             MsgBox(My.Resources.Recurso.Dispositivo_incompatible_con_el_sistema, MsgBoxStyle.Critical)
         End If
