@@ -20,7 +20,7 @@ Module M_Registro
     Function fechainternet(ByVal pais As String) As String
         Dim cliente As New System.Net.WebClient
         Dim datos As Byte()
-        datos = cliente.DownloadData("http://quehoraesen.net/" & pais)
+        datos = cliente.DownloadData(My.MySettings.Default.PaginaFecha & pais)
         Dim codigo As New System.Text.UTF8Encoding
         Dim Hora_Actual As String
         Dim indice As Integer
@@ -351,7 +351,7 @@ Module M_Registro
 
         Dim objWebReq As System.Net.WebRequest
         Dim objResp As System.Net.WebResponse
-        objWebReq = System.Net.WebRequest.Create(New System.Uri("http://www.google.com/"))
+        objWebReq = System.Net.WebRequest.Create(New System.Uri(My.MySettings.Default.SondaConexion))
         Try
             objResp = objWebReq.GetResponse
             objResp.Close()

@@ -22,5 +22,22 @@ Namespace My
                 Return CType(Me("TD200_v2_4_ar_com_galleto_www_WebServiceCYVINIX"), String)
             End Get
         End Property
+        ' The connectivity probe IsConnectionAvailable asks: its stand-in answers on this machine (README.md).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8089/")>  _
+        Public ReadOnly Property SondaConexion() As String
+            Get
+                Return CType(Me("SondaConexion"), String)
+            End Get
+        End Property
+
+        ' The date page fechainternet reads, the country following it: its stand-in answers on this machine (README.md).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8089/")>  _
+        Public ReadOnly Property PaginaFecha() As String
+            Get
+                Return CType(Me("PaginaFecha"), String)
+            End Get
+        End Property
     End Class
 End Namespace
