@@ -13,7 +13,7 @@ Public Class BaseDatosTests
         AbrirBaseNueva()
         Using conexion As New SQLiteConnection(stringConexionSQL)
             conexion.Open()
-            Dim comando As New SQLiteCommand("INSERT INTO Pacientes (Nombre, DNI, Sexo, FechaNacimiento, Direccion, Telefono, Celular, Email, Ocupacion, Observaciones) VALUES (@n, '1', 'F', '2000-01-01', '', '', '', '', '', ''); INSERT INTO Configuraciones (Estabilizacion) VALUES (1.25)", conexion)
+            Dim comando As New SQLiteCommand("INSERT INTO Pacientes (Nombre, Sexo, Dni) VALUES (@n, 'F', '1'); INSERT INTO Configuraciones (Estabilizacion) VALUES (1.25)", conexion)
             comando.Parameters.AddWithValue("@n", "Ana")
             comando.ExecuteNonQuery()
         End Using

@@ -2,16 +2,20 @@
 
 ''' <summary>What the tests share: the program's database opened as main() opens it, and answering dialogs.</summary>
 Public Module Entorno
-    ''' <summary>The database main() writes out on a new machine.</summary>
+    ''' <summary>The program's name, under which it keeps its settings.</summary>
+    Public Const Programa As String = "TD500v3"
+
+    ''' <summary>The database main() opened.</summary>
     Public ReadOnly Property RutaBase As String
         Get
-            Return My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite"
+            Return stringConexionSQL.Substring("data source=".Length)
         End Get
     End Property
 
     ''' <summary>Runs modFunctions.main() past the first start, on a new copy of the seed database.</summary>
     Public Sub AbrirBaseNueva()
-        SaveSetting(Application.ProductName, "Config", "First", "0")
+        SaveSetting(Programa, "Config", "First", "0")
+        Assert.True(modFunctions.main())
         File.Delete(RutaBase)
         Assert.True(modFunctions.main())
     End Sub

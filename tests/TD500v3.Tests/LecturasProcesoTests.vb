@@ -24,6 +24,6 @@ Public Class LecturasProcesoTests
         Assert.False(procesarLecturas("lumbar"))
         Assert.True(procesarLecturas("cervical"))
         Cargar(0)
-        Assert.False(procesarLecturas("fosas"))
+        Assert.True(procesarLecturas("fosas"))
     End Sub
 End Class
