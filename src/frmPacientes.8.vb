@@ -83,9 +83,9 @@ Partial Public Class frmPacientes
             ' The bar graph takes the seven per-level differences from S1 up to T12. The line
             ' graph takes the fourteen left/right values, in pairs, in the same level order.
             If mnuGraficoLineas.Checked = False Then
-                imagenGrafico = dibujarLecturasLumbar(difS1Obtenido, difL5Obtenido, difL4Obtenido, difL3Obtenido, difL2Obtenido, difL1Obtenido, difT12Obtenido)
+                imagenGrafico = dibujarLecturasLumbar(difS1Obtenido, difL5Obtenido, difL4Obtenido, difL3Obtenido, difL2Obtenido, difL1Obtenido, difT12Obtenido, False)
             Else
-                imagenGrafico = dibujarLecturasLumbarLineas(S1_I_Obtenido, S1_D_Obtenido, L5_I_Obtenido, L5_D_Obtenido, L4_I_Obtenido, L4_D_Obtenido, L3_I_Obtenido, L3_D_Obtenido, L2_I_Obtenido, L2_D_Obtenido, L1_I_Obtenido, L1_D_Obtenido, T12_I_Obtenido, T12_D_Obtenido)
+                imagenGrafico = dibujarLecturasLumbarLineas(S1_I_Obtenido, S1_D_Obtenido, L5_I_Obtenido, L5_D_Obtenido, L4_I_Obtenido, L4_D_Obtenido, L3_I_Obtenido, L3_D_Obtenido, L2_I_Obtenido, L2_D_Obtenido, L1_I_Obtenido, L1_D_Obtenido, T12_I_Obtenido, T12_D_Obtenido, False)
             End If
 
             ' The time stamped is when the dialog returned OK, shown in the current culture's

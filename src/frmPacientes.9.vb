@@ -232,7 +232,7 @@ Partial Public Class frmPacientes
     ''' "cervical" and "lumbar". Any other value returns Nothing, which the picture boxes accept as
     ''' no image.
     ''' </summary>
-    Private Function dibujarParaVistaPrevia(idOrden As Integer, tipoGrafico As String, graficoLineas As Integer, fondoBlanco As Boolean) As Image
+    Private Function dibujarParaVistaPrevia(idOrden As Integer, tipoGrafico As String, graficoLineas As Integer, Optional fondoBlanco As Boolean = False) As Image
         If tipoGrafico = "total" Then
             If graficoLineas = 0 Then
                 ' Takes the 26 base values from S1 up to Atlas first, then the _I/_D pairs in the
@@ -280,6 +280,40 @@ Partial Public Class frmPacientes
                 Return dibujarLecturasLumbarLineas(S1_I(idOrden), S1_D(idOrden), L5_I(idOrden), L5_D(idOrden), L4_I(idOrden), L4_D(idOrden), L3_I(idOrden), L3_D(idOrden), L2_I(idOrden), L2_D(idOrden),
                                L1_I(idOrden), L1_D(idOrden), T12_I(idOrden), T12_D(idOrden), fondoBlanco)
             End If
+        Else
+            Return Nothing
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Draws the organs affected by one reading slot, for the affections page. The organ drawings
+    ''' have no line or white-background variant, so graficoLineas and fondoBlanco change nothing.
+    ''' A "fosas" reading or any other type returns Nothing.
+    ''' </summary>
+    Private Function dibujarParaAfecciones(idOrden As Integer, tipoGrafico As String, graficoLineas As Integer, fondoBlanco As Boolean) As Image
+        If tipoGrafico = "total" Then
+            Return dibujarafeccionesTotal_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden), T12(idOrden), T11(idOrden), T10(idOrden), T9(idOrden), T8(idOrden), T7(idOrden),
+                                            T6(idOrden), T5(idOrden), T4(idOrden), T3(idOrden), T2(idOrden), T1(idOrden), C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
+        ElseIf tipoGrafico = "cervical" Then
+            Return dibujarafeccionesCervical_1(C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
+        ElseIf tipoGrafico = "lumbar" Then
+            Return dibujarafeccionesLumbar_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden))
+        Else
+            Return Nothing
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Same as dibujarParaAfecciones, for the nervous-system drawing of the slot.
+    ''' </summary>
+    Private Function dibujarParaNervio(idOrden As Integer, tipoGrafico As String, graficoLineas As Integer, fondoBlanco As Boolean) As Image
+        If tipoGrafico = "total" Then
+            Return dibujarasistemanerviosoTotal_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden), T12(idOrden), T11(idOrden), T10(idOrden), T9(idOrden), T8(idOrden), T7(idOrden),
+                                                  T6(idOrden), T5(idOrden), T4(idOrden), T3(idOrden), T2(idOrden), T1(idOrden), C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
+        ElseIf tipoGrafico = "cervical" Then
+            Return dibujarasistemanerviosoCervical_1(C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
+        ElseIf tipoGrafico = "lumbar" Then
+            Return dibujarsistemanerviosoLumbar_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden))
         Else
             Return Nothing
         End If
