@@ -2092,7 +2092,7 @@ Partial Class frmPacientes
         Me.SplitContainer1.Panel1.Controls.Add(Me.FlowLayoutPanel1)
         Me.SplitContainer1.Panel2.Controls.Add(Me.TabControl1)
         Me.SplitContainer1.Size = New System.Drawing.Size(986, 568)
-        Me.SplitContainer1.SplitterDistance = 350
+        Me.SplitContainer1.SplitterDistance = 400
         Me.SplitContainer1.TabIndex = 0
         '
         'FlowLayoutPanel1
@@ -2107,7 +2107,7 @@ Partial Class frmPacientes
         Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.FlowLayoutPanel1.Location = New System.Drawing.Point(0, 0)
         Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
-        Me.FlowLayoutPanel1.Size = New System.Drawing.Size(350, 568)
+        Me.FlowLayoutPanel1.Size = New System.Drawing.Size(400, 568)
         Me.FlowLayoutPanel1.TabIndex = 0
         '
         'panelLectura1_a
@@ -2502,7 +2502,7 @@ Partial Class frmPacientes
         Me.TabControl1.Location = New System.Drawing.Point(0, 0)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.SelectedIndex = 0
-        Me.TabControl1.Size = New System.Drawing.Size(638, 568)
+        Me.TabControl1.Size = New System.Drawing.Size(582, 568)
         Me.TabControl1.TabIndex = 0
         '
         'TabPage1
@@ -2511,7 +2511,7 @@ Partial Class frmPacientes
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(630, 542)
+        Me.TabPage1.Size = New System.Drawing.Size(574, 542)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = "Órgano"
         Me.TabPage1.UseVisualStyleBackColor = True
@@ -2521,7 +2521,7 @@ Partial Class frmPacientes
         Me.Pic_Organos.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Pic_Organos.Location = New System.Drawing.Point(3, 3)
         Me.Pic_Organos.Name = "Pic_Organos"
-        Me.Pic_Organos.Size = New System.Drawing.Size(624, 536)
+        Me.Pic_Organos.Size = New System.Drawing.Size(568, 536)
         Me.Pic_Organos.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.Pic_Organos.TabStop = False
         '
@@ -2531,7 +2531,7 @@ Partial Class frmPacientes
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
         Me.TabPage2.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage2.Size = New System.Drawing.Size(630, 542)
+        Me.TabPage2.Size = New System.Drawing.Size(574, 542)
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "Nervioso"
         Me.TabPage2.UseVisualStyleBackColor = True
@@ -2541,7 +2541,7 @@ Partial Class frmPacientes
         Me.Pic_Nervioso.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Pic_Nervioso.Location = New System.Drawing.Point(3, 3)
         Me.Pic_Nervioso.Name = "Pic_Nervioso"
-        Me.Pic_Nervioso.Size = New System.Drawing.Size(624, 536)
+        Me.Pic_Nervioso.Size = New System.Drawing.Size(568, 536)
         Me.Pic_Nervioso.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.Pic_Nervioso.TabStop = False
         '
