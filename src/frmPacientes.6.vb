@@ -131,6 +131,63 @@ Partial Public Class frmPacientes
 
     End Sub
 
+    Private Sub mnuProfesional_Click(sender As Object, e As EventArgs) Handles mnuProfesional.Click
+        Dim frm As New frmProfesional
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub BackUpBaseDeDatosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackUpBaseDeDatosToolStripMenuItem.Click
+        Dim frm As New frmbkBaseDatos
+        frm.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' After a restore, or a connection to another database, nothing of the replaced data stays on
+    ''' screen: the readings in the slots belong to it and cannot be saved.
+    ''' </summary>
+    Private Sub RestaurarBaseDeDatosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestaurarBaseDeDatosToolStripMenuItem.Click
+        Dim frm As New frmRestBaseDatos
+        frm.ShowDialog()
+        saveOK = False
+        mnuLimpiarCampos_Click(sender, e)
+    End Sub
+
+    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+        Dim frm As New frmConexionBaseDatos
+        If frm.ShowDialog() = DialogResult.OK AndAlso main() Then
+            saveOK = False
+            mnuLimpiarCampos_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim frm As New frmverificador
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub CompilacionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompilacionToolStripMenuItem.Click
+        MsgBox(Application.ProductName & " " & Application.ProductVersion & vbCrLf & "Scanner " & versionScanner, MsgBoxStyle.Information, CompilacionToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub InstalarCystalReportsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstalarCystalReportsToolStripMenuItem.Click
+        instalarcystalr()
+    End Sub
+
+    ''' <summary>
+    ''' The driver forms set msgError to the installer's first message and return OK.
+    ''' </summary>
+    Private Sub mnuInstalarDriver_Click(sender As Object, e As EventArgs) Handles mnuInstalarDriver.Click
+        If MsgBox(Recurso.Confirma_instalar_los_controladores_del_dispositivo, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        msgError = ""
+        Dim frm As Form = If(Environment.Is64BitOperatingSystem, CType(New frmDriverScanner64, Form), New frmDriverScanner32)
+        If frm.ShowDialog() = DialogResult.OK Then
+            MsgBox(If(msgError <> "", msgError, Recurso.Instalacion_finalizada), MsgBoxStyle.Information)
+        Else
+            MsgBox(Recurso.Error_al_instalar_controlador, MsgBoxStyle.Exclamation)
+        End If
+    End Sub
+
+
 #End Region
 
 #Region " Menú Configurar"

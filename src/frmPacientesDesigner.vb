@@ -2664,7 +2664,7 @@ Partial Class frmPacientes
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCystalReportsToolStripMenuItem})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCystalReportsToolStripMenuItem})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "Herramientas"
         '
@@ -2675,9 +2675,8 @@ Partial Class frmPacientes
         '
         'ToolStripMenuItem8
         '
-        Me.ToolStripMenuItem8.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem})
         Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Text = "Base de datos"
+        Me.ToolStripMenuItem8.Text = "Conexión con base de datos"
         '
         'BackUpBaseDeDatosToolStripMenuItem
         '

@@ -467,7 +467,8 @@ Partial Module modFunctions
                 End Try
             End If
 
-            rutaBD = My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite"
+            ' The database chosen with frmConexionBaseDatos, or else the bundled one.
+            rutaBD = GetSetting(Application.ProductName, "Config", "Path", My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite")
 
             If Trim(rutaBD) <> "" Then
                 If Not File.Exists(rutaBD) Then
