@@ -24,9 +24,9 @@ Public Class LicenciaTests
 
     <Fact>
     Public Sub Activar_pregunta_al_servidor_y_muestra_su_rechazo_sin_registrar_nada()
-        Dim guardado = GetSetting("TD500v3", "InstallCode", "InstallCode", "")
+        Dim guardado = GetSetting(Programa, "InstallCode", "InstallCode", "")
         Assert.Equal({"Frm_msj_error2: El código de activación no es válido"}, ActivarCon("0123-4567"))
-        Assert.Equal(guardado, GetSetting("TD500v3", "InstallCode", "InstallCode", ""))
+        Assert.Equal(guardado, GetSetting(Programa, "InstallCode", "InstallCode", ""))
     End Sub
 
     <Fact>
