@@ -22,6 +22,7 @@ Namespace My
                 Return CType(Me("TD200_v2_4_ar_com_galleto_www_WebServiceCYVINIX"), String)
             End Get
         End Property
+
         ' The connectivity probe IsConnectionAvailable asks: its stand-in answers on this machine (README.md).
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8089/")>  _
