@@ -169,6 +169,11 @@ Partial Public Class frmPacientes
         MsgBox(Application.ProductName & " " & Application.ProductVersion & vbCrLf & "Scanner " & versionScanner, MsgBoxStyle.Information, CompilacionToolStripMenuItem.Text)
     End Sub
 
+    Private Sub ActivarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivarToolStripMenuItem.Click
+        Dim frm As New registro
+        frm.ShowDialog()
+    End Sub
+
     Private Sub InstalarCystalReportsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstalarCystalReportsToolStripMenuItem.Click
         instalarcystalr()
     End Sub
