@@ -2060,8 +2060,7 @@ Partial Class frmPacientes
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(130, 32)
         Me.Button1.TabIndex = 6
-        Me.Button1.Text = "Button1"
-        Me.Button1.Visible = False
+        Me.Button1.Text = "Verificar scanner"
         '
         'cmdGuardarLecturas
         '

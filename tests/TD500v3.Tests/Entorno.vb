@@ -20,9 +20,34 @@ Public Module Entorno
         Assert.True(modFunctions.main())
     End Sub
 
+    ''' <summary>The main window as the program opens it, on a new database.</summary>
+    Public Function VentanaNueva() As frmPacientes
+        AbrirBaseNueva()
+        Dim f As New frmPacientes
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Runs accion and, once it shows a form of type T, hands that form to enDialogo.</summary>
+    Public Sub EnDialogo(Of T As Form)(ByVal accion As Action, ByVal enDialogo As Action(Of T))
+        Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                   If d Is Nothing Then Return
+                                   reloj.Stop()
+                                   enDialogo(d)
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Stop()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Answers the dialogs that open while accion runs (MsgBox, or a form shown with ShowDialog), one
-    ''' result each, in order. Returns what each dialog showed: its caption and its controls' texts.
+    ''' result each, in order. Returns what each dialog showed: its caption and its message, or its controls' texts.
     ''' </summary>
     Public Function Responder(ByVal accion As Action, ParamArray respuestas As DialogResult()) As List(Of String)
         Dim vistos As New List(Of String)
@@ -31,7 +56,9 @@ Public Module Entorno
         AddHandler reloj.Tick, Sub()
                                    Dim dialogo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
                                    If pendientes.Count = 0 OrElse dialogo Is Nothing Then Return
-                                   vistos.Add(dialogo.Text & ": " & String.Join(" ", dialogo.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                   ' Mono's MessageBox draws its text itself and keeps it in msgbox_text.
+                                   Dim mensaje = dialogo.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   vistos.Add(dialogo.Text & ": " & If(mensaje IsNot Nothing, CStr(mensaje.GetValue(dialogo)), String.Join(" ", dialogo.Controls.Cast(Of Control).Select(Function(c) c.Text))))
                                    dialogo.DialogResult = pendientes.Dequeue()
                                End Sub
         reloj.Start()

@@ -1,0 +1,92 @@
+''' <summary>The main window's menus that open the program's other parts.</summary>
+Public Class MenusTests
+    Private Function Contar(ByVal consulta As String) As Integer
+        Using conexion As New SQLiteConnection(stringConexionSQL)
+            conexion.Open()
+            Return CInt(New SQLiteCommand(consulta, conexion).ExecuteScalar())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Profesional_guarda_los_datos_del_profesional()
+        Using f = VentanaNueva()
+            EnDialogo(Of frmProfesional)(AddressOf f.mnuProfesional.PerformClick,
+                                         Sub(d)
+                                             d.txtNombre.Text = "Dra. Paz"
+                                             Responder(AddressOf d.cmdNuevo.PerformClick, DialogResult.OK)
+                                             d.Close()
+                                         End Sub)
+            Assert.Equal(1, Contar("SELECT Count(*) FROM Profesionales WHERE Nombre = 'Dra. Paz'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Backup_y_restauracion_copian_la_base_y_la_ventana_queda_vacia()
+        Dim carpeta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(carpeta)
+        Using f = VentanaNueva()
+            EnDialogo(Of frmbkBaseDatos)(AddressOf f.BackUpBaseDeDatosToolStripMenuItem.PerformClick,
+                                         Sub(d)
+                                             d.txtRuta.Text = carpeta
+                                             d.cmdImportar.PerformClick()
+                                         End Sub)
+            Assert.True(File.Exists(Path.Combine(carpeta, "database.sqlite")))
+
+            f.txtNombre.Text = "Ana"
+            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
+            EnDialogo(Of frmRestBaseDatos)(AddressOf f.RestaurarBaseDeDatosToolStripMenuItem.PerformClick,
+                                           Sub(d)
+                                               d.txtRuta.Text = carpeta
+                                               d.cmdImportar.PerformClick()
+                                           End Sub)
+            Assert.Equal(0, Contar("SELECT Count(*) FROM Pacientes"))
+            Assert.Equal("", f.txtNombre.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Conexion_crea_una_base_nueva_y_main_la_abre()
+        Dim ruta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".sqlite")
+        Using f = VentanaNueva()
+            Try
+                EnDialogo(Of frmConexionBaseDatos)(AddressOf f.ToolStripMenuItem8.PerformClick,
+                                                   Sub(d)
+                                                       d.txtPath.Text = ruta
+                                                       d.cmdSave.PerformClick()
+                                                   End Sub)
+                Assert.Equal(ruta, RutaBase)
+                Assert.Equal(0, Contar("SELECT Count(*) FROM Pacientes"))
+            Finally
+                DeleteSetting(Programa, "Config", "Path")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Compilacion_muestra_la_version_y_el_scanner_esperado()
+        Using f = VentanaNueva()
+            Dim vistos = Responder(AddressOf f.CompilacionToolStripMenuItem.PerformClick, DialogResult.OK)
+            Assert.Contains(versionScanner, vistos.Single())
+            Assert.Contains(Application.ProductVersion, vistos.Single())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Instalar_driver_confirma_y_muestra_el_resultado_del_instalador()
+        Using f = VentanaNueva()
+            Dim vistos = Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.Contains("No .inf files provided", vistos.Last())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Activar_muestra_los_terminos_de_la_licencia_y_el_verificador_el_scanner()
+        Using f = VentanaNueva()
+            Dim vistos = Responder(AddressOf f.ActivarToolStripMenuItem.PerformClick, DialogResult.Cancel)
+            Assert.StartsWith("Formulario de registro", vistos.Single())
+            f.tabPacientes.SelectedTab = f.tabEscaneos
+            vistos = Responder(AddressOf f.Button1.PerformClick, DialogResult.Cancel)
+            Assert.StartsWith("Estabilizar temperaturas", vistos.Single())
+        End Using
+    End Sub
+End Class
