@@ -1,22 +1,26 @@
-Imports System.Reflection
 Imports TD500v3.My.Resources
 
 ''' <summary>The scanner stand-in (stubs/Scanner) on /dev/ttyUSB7, while it lives.</summary>
 Public Class Escaner
     Implements IDisposable
     Public Const Puerto As String = "/dev/ttyUSB7"
+    Private ReadOnly archivo As String = Path.GetTempFileName()
     Private ReadOnly proceso As Process
     Private Declare Function kill Lib "libc" (pid As Integer, sig As Integer) As Integer
 
     ''' <summary>pasos: the device's steps, "left right flag" a line (stubs/Scanner/Escaner.vb).</summary>
     Public Sub New(pasos As String, Optional id As String = "00496")
         Assert.Contains("modemctl", Environment.GetEnvironmentVariable("LD_PRELOAD"))
-        Dim archivo = Path.GetTempFileName()
-        File.WriteAllText(archivo, pasos)
+        Enviar(pasos)
         Dim carpeta = AppDomain.CurrentDomain.BaseDirectory
         proceso = Process.Start("bash", String.Join(" ", Path.Combine(carpeta, "../../../../../stubs/Scanner/puerto.sh"), Puerto, Path.Combine(carpeta, "StandIns.Scanner.exe"), archivo, id))
         Lanzador.Avisos()
         Assert.True(Esperar(Function() File.Exists(Puerto)))
+    End Sub
+
+    ''' <summary>Changes what the device sends from its next pass on.</summary>
+    Public Sub Enviar(pasos As String)
+        File.WriteAllText(archivo, pasos)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -36,37 +40,114 @@ Public Class Escaner
         Return True
     End Function
 
-    ''' <summary>Runs accion, answers with OK the message box it shows (from any thread) and returns its text.</summary>
+    ''' <summary>Runs accion and answers with OK the message box shown after it returns (from a timer or the port's thread).</summary>
     Public Shared Function Aviso(accion As Action) As String
-        Dim texto As String = Nothing
-        Dim abierto = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   Dim dialogo = abierto()
-                                   If dialogo Is Nothing OrElse texto IsNot Nothing Then Return
-                                   texto = dialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
-                                   dialogo.DialogResult = DialogResult.OK
-                               End Sub
-        reloj.Start()
+        Dim abierto = Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible)
         accion()
-        Assert.True(Esperar(Function() texto IsNot Nothing AndAlso abierto() Is Nothing))
-        reloj.Stop()
-        Return texto
+        Assert.True(Esperar(abierto))
+        Return Responder(Sub() Assert.True(Esperar(Function() Not abierto())), DialogResult.OK).Single()
     End Function
 End Class
 
 Public Class ScannerTests
+    Private Sub Configurar(automatico As Boolean)
+        SaveSetting(Programa, "Config", "PortCOM", Escaner.Puerto)
+        SaveSetting(Programa, "Config", "AutoPort", If(automatico, "1", "0"))
+    End Sub
+
+    Private Function Grados(etiqueta As Label) As Double
+        Return Double.Parse(etiqueta.Text.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function Comprobar(pasos As String, Optional id As String = "00496") As String
+        Configurar(False)
+        Using escaner As New Escaner(pasos, id), f As New frmPuertoCOM
+            f.Show()
+            f.cboPuertos.SelectedItem = Escaner.Puerto
+            Return Escaner.Aviso(AddressOf f.cmdVerificar.PerformClick)
+        End Using
+    End Function
+
     <Fact>
     Public Sub PuertoCOM_lista_el_puerto_del_escaner_lo_comprueba_y_lo_guarda()
-        SaveSetting(Application.ProductName, "Config", "AutoPort", "0")
+        Configurar(True)
+        SaveSetting(Programa, "Config", "PortCOM", "")
         Using escaner As New Escaner("36.0 36.0"), f As New frmPuertoCOM
             f.Show()
             Assert.Contains(Escaner.Puerto, f.cboPuertos.Items.Cast(Of String))
+            f.chkAutomatico.Checked = False
             f.cboPuertos.SelectedItem = Escaner.Puerto
-            Assert.Equal(Recurso.Dispositivo_conectado_en & " " & Escaner.Puerto, Escaner.Aviso(AddressOf f.cmdVerificar.PerformClick))
-            Assert.Equal(Recurso.Configuracion_establecida, Escaner.Aviso(AddressOf f.cmdOK.PerformClick))
+            Assert.EndsWith(Recurso.Dispositivo_conectado_en & " " & Escaner.Puerto, Escaner.Aviso(AddressOf f.cmdVerificar.PerformClick))
+            Assert.EndsWith(Recurso.Configuracion_establecida, Responder(AddressOf f.cmdOK.PerformClick, DialogResult.OK).Single())
         End Using
-        Assert.Equal(Escaner.Puerto, GetSetting(Application.ProductName, "Config", "PortCOM"))
-        Assert.Equal("0", GetSetting(Application.ProductName, "Config", "AutoPort"))
+        Assert.Equal(Escaner.Puerto, GetSetting(Programa, "Config", "PortCOM"))
+        Assert.Equal("0", GetSetting(Programa, "Config", "AutoPort"))
+    End Sub
+
+    <Fact>
+    Public Sub PuertoCOM_da_otro_id_por_incompatible_y_un_puerto_sin_lineas_por_vacio()
+        Assert.EndsWith(Recurso.Dispositivo_incompatible_con_el_sistema, Comprobar("36.0 36.0", "00497"))
+        Assert.EndsWith(Recurso.El_sistema_no_pudo_detectar_un_scanner_conectado, Comprobar(""))
+    End Sub
+
+    <Fact>
+    Public Sub NeuroCalometro_sigue_al_escaner_del_puerto_guardado_y_guarda_el_umbral()
+        AbrirBaseNueva()
+        Configurar(False)
+        Using escaner As New Escaner("36.5 36.0 1"), f As New frmNeuroCalometro
+            f.Show()
+            Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 + 111))
+            Assert.Equal({36.5, 36.0}, {Grados(f.lblTempIzq), Grados(f.lblTempDer)})
+            Assert.Equal("Dispositivo conectado en " & Escaner.Puerto, f.toolState.Text)
+            escaner.Enviar("36.0 36.5 1")
+            Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 - 111))
+        End Using
+        Using o As New frmNeuroCalometroOpciones
+            o.Show()
+            o.trackBarSound.Value = 2
+            o.cmdNuevo.PerformClick()
+        End Using
+        Using o As New frmNeuroCalometroOpciones
+            o.Show()
+            Assert.Equal("0.6", o.lblInfo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Estabilizar_guarda_el_delta_de_30_lecturas_que_los_formularios_aplican_y_Restablecer_lo_vuelve_a_0()
+        AbrirBaseNueva()
+        Configurar(False)
+        arrayEstabilizarTemperaturas_3 = New Double(1, 45) {}
+        Using escaner As New Escaner("36.4 36.0")
+            Using f As New frmEstabilizarTemperaturas
+                f.Show()
+                Assert.True(Escaner.Esperar(Function() Grados(f.lblTempIzq) = 36.4 AndAlso Grados(f.lblTempDer) = 36.0))
+                f.timerEstabilizador.Interval = 100
+                Assert.EndsWith(Recurso.Estabilizacion_de_temperatura_correcta, Escaner.Aviso(AddressOf f.cmdOk.PerformClick))
+                Assert.Equal(0.2, obtenerDelta(), 1)
+            End Using
+            Using f As New frmNeuroCalometro
+                f.Show()
+                Assert.True(Escaner.Esperar(Function() Grados(f.lblTempIzq) = 36.2 AndAlso Grados(f.lblTempDer) = 36.2))
+            End Using
+            Using f As New frmEstabilizarTemperaturas
+                f.Show()
+                Assert.EndsWith(Recurso.Estabilizador_restablecido, Responder(AddressOf f.mnuReestate.PerformClick, DialogResult.OK).Single())
+            End Using
+        End Using
+        Assert.Equal(0.0, obtenerDelta())
+    End Sub
+
+    <Fact>
+    Public Sub Verificador_busca_el_escaner_por_si_mismo_y_muestra_su_linea()
+        Configurar(True)
+        ' The form logs every reading into c:\logCYVINIX, which Mono takes as relative to the working folder.
+        Directory.CreateDirectory("c:/logCYVINIX")
+        Using escaner As New Escaner("36.4 36.0 1"), f As New frmverificador
+            f.Show()
+            Assert.True(Escaner.Esperar(Function() f.TextBox1.Text = "0,0,1,15478,15458,0,0,00496"))
+            Assert.Equal(Recurso.Dispositivo_conectado_en & " " & Escaner.Puerto, f.toolState.Text)
+        End Using
+        Assert.Contains("TI com;15478; TD com;15458;", File.ReadAllText("c:/logCYVINIX/LOG.txt"))
     End Sub
 End Class
