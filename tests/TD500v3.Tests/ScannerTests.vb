@@ -40,12 +40,25 @@ Public Class Escaner
         Return True
     End Function
 
-    ''' <summary>Runs accion and answers with OK the message box shown after it returns (from a timer or the port's thread).</summary>
+    ''' <summary>
+    ''' Runs accion and answers with OK the message box it leads to, also one shown after accion returns (from a
+    ''' timer or the port's thread), which Responder does not wait for. Returns the box's message.
+    ''' </summary>
     Public Shared Function Aviso(accion As Action) As String
-        Dim abierto = Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible)
+        Dim texto As String = Nothing
+        Dim abierto = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   Dim dialogo = abierto()
+                                   If dialogo Is Nothing OrElse texto IsNot Nothing Then Return
+                                   texto = dialogo.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo)
+                                   dialogo.DialogResult = DialogResult.OK
+                               End Sub
+        reloj.Start()
         accion()
-        Assert.True(Esperar(abierto))
-        Return Responder(Sub() Assert.True(Esperar(Function() Not abierto())), DialogResult.OK).Single()
+        Assert.True(Esperar(Function() texto IsNot Nothing AndAlso abierto() Is Nothing))
+        reloj.Stop()
+        Return texto
     End Function
 End Class
 
