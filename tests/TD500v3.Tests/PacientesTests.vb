@@ -1,0 +1,73 @@
+Public Class PacientesTests
+    ''' <summary>The main window as the program opens it, on a new database.</summary>
+    Private Function Ventana() As frmPacientes
+        AbrirBaseNueva()
+        Dim f As New frmPacientes
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Archivo > Abrir: types filtro in the dialog's search box and opens the patient found.</summary>
+    Private Sub Abrir(ByVal f As frmPacientes, ByVal filtro As String)
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   Dim d = Application.OpenForms.OfType(Of frmPacientesAbrir)().FirstOrDefault(Function(x) x.Visible)
+                                   If d Is Nothing Then Return
+                                   reloj.Stop()
+                                   d.txtNombre.Text = filtro
+                                   If d.gridPacientes.SelectedRows.Count = 1 Then d.cmdOpen.PerformClick() Else d.Close()
+                               End Sub
+        reloj.Start()
+        f.mnuOpen.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Un_paciente_nuevo_se_guarda_se_encuentra_por_nombre_y_por_dni_se_modifica_y_se_elimina()
+        Using f = Ventana()
+            f.txtNombre.Text = "Ana Gómez"
+            f.txtDni.Text = "28123456"
+            f.txtLocalidad.Text = "Rosario"
+            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.True(existePaciente("Ana Gómez", 0))
+            Assert.Equal("Ana Gómez -  - Rosario", f.lblPacienteSeleccionado.Text)
+
+            f.mnuLimpiarCampos.PerformClick()
+            Abrir(f, "Gómez")
+            Assert.Equal("28123456", f.txtDni.Text)
+            f.mnuLimpiarCampos.PerformClick()
+            Abrir(f, "28123456")
+            Assert.Equal("Ana Gómez", f.txtNombre.Text)
+
+            f.txtDireccion.Text = "Mitre 100"
+            Responder(AddressOf f.cmdModificar.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.Equal("Mitre 100", obtenerDato("Pacientes", "Direccion", "28123456", "Dni", False))
+
+            Responder(AddressOf f.cmdEliminar.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.False(existePaciente("Ana Gómez", 0))
+            Assert.Equal("", f.txtNombre.Text)
+            Assert.False(f.cmdModificar.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Sin_nombre_no_se_guarda_y_lo_avisa()
+        Using f = Ventana()
+            f.txtNombre.Text = "  "
+            Dim vistos = Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.OK, DialogResult.OK)
+            Assert.Equal({"TD500v3: OK"}, vistos)
+            Assert.Equal(0, ultimoID("Pacientes"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Un_nombre_repetido_se_guarda_solo_si_se_confirma()
+        Using f = Ventana()
+            f.txtNombre.Text = "Luis"
+            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.No)
+            Assert.Equal(1, ultimoID("Pacientes"))
+            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.Equal(2, ultimoID("Pacientes"))
+        End Using
+    End Sub
+End Class
