@@ -99,8 +99,8 @@ Partial Public Class frmPacientes
         txtObservaciones.Text = ""
         txtObservacionesPaciente.Text = ""
         cboSexo.SelectedIndex = 0
-        ' Only the date part is formatted, so the picker gets today at midnight.
-        dtFechaNacimiento.Value = Now.ToString("dd/MM/yyyy")
+        ' The picker gets today at midnight.
+        dtFechaNacimiento.Value = Today
 
         lstDatos.Items.Clear()
 

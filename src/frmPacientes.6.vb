@@ -90,6 +90,122 @@ Partial Public Class frmPacientes
     End Sub
 
     ''' <summary>
+    ''' Registers the treatment page as the selected history's treatment or, when the history has
+    ''' one, writes the page over it.
+    ''' </summary>
+    Private Sub cmdGuardarTatamiento_Click(sender As Object, e As EventArgs) Handles cmdGuardarTatamiento.Click
+
+        If idPaciente = 0 Then
+            MsgBox(Recurso.Debe_seleccionar_un_paciente_antes_de_guardar_tratamiento, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If lstDatos.SelectedItems.Count = 0 Then
+            MsgBox(Recurso.No_ha_seleccionado_o_creado_una_historia_clinica, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If lstDatos.SelectedItems(0).ImageIndex = 1 Then
+            MsgBox(Recurso.Historia_clinica_cerrada, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        ' Column 1 of the row reads "No" while the history has no treatment.
+        Dim nuevo As Boolean = (lstDatos.SelectedItems(0).SubItems(1).Text = "No")
+        If MsgBox(If(nuevo, Recurso.Confirma_registrar_tratamiento, Recurso.Confirma_modificar_los_datos_del_tratamiento_seleccionado), MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            Dim campos = cajasTratamiento()
+            Using conn As New SQLiteConnection(stringConexionSQL)
+                Dim cmd As New SQLiteCommand("UPDATE Tratamientos SET ID_Tipo = @ID_Tipo, NoAsiste = @NoAsiste, " & String.Join(", ", campos.Keys.Select(Function(c) c & " = @" & c)) & " WHERE ID_HC = @ID_HC", conn)
+                If nuevo Then
+                    cmd.CommandText = "INSERT INTO Tratamientos (ID_HC, ID_Paciente, ID_Profesional, ID_Tipo, Fecha, NoAsiste, " & String.Join(", ", campos.Keys) &
+                                      ") VALUES (@ID_HC, @ID_Paciente, @ID_Profesional, @ID_Tipo, @Fecha, @NoAsiste, @" & String.Join(", @", campos.Keys) & ")"
+                    cmd.Parameters.AddWithValue("@ID_Paciente", idPaciente)
+                    ' Profesionales holds the one professional using the program.
+                    cmd.Parameters.AddWithValue("@ID_Profesional", ultimoID("Profesionales"))
+                    cmd.Parameters.AddWithValue("@Fecha", Now.ToString("yyyy-MM-dd HH:mm:ss"))
+                End If
+                cmd.Parameters.AddWithValue("@ID_HC", Convert.ToInt32(lstDatos.SelectedItems(0).Tag))
+                cmd.Parameters.AddWithValue("@ID_Tipo", cboTipoTratamiento.SelectedIndex)
+                cmd.Parameters.AddWithValue("@NoAsiste", If(chkNoAsistio.Checked, 1, 0))
+                For Each campo In campos
+                    cmd.Parameters.AddWithValue("@" & campo.Key, campo.Value.Text)
+                Next
+                conn.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+
+            ' The same label agregarHistoriaClinica gives a history's treatment column.
+            lstDatos.SelectedItems(0).SubItems(1).Text = If(cboTipoTratamiento.SelectedIndex = 0, Recurso.Ajustes, Recurso.Listado)
+            cboTipoTratamiento.Enabled = False
+
+            Me.Cursor = Cursors.Default
+            MsgBox(If(nuevo, Recurso.El_tratamiento_fue_registroado_correctamente, Recurso.Tratamiento_modificado_correctamente), MsgBoxStyle.Information)
+
+        Catch ex As SQLiteException
+            Me.Cursor = Cursors.Default
+            MsgBox("Error SQL: " & ex.Message, MsgBoxStyle.Exclamation)
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' The treatment page's text boxes by the Tratamientos column each one holds.
+    ''' </summary>
+    Private Function cajasTratamiento() As Dictionary(Of String, TextBox)
+        Return New Dictionary(Of String, TextBox) From {
+            {"OCC", txtOCC}, {"S", txtLS}, {"I_I", txtLII}, {"I_D", txtLID},
+            {"L5", txtL5}, {"L4", txtL4}, {"L3", txtL3}, {"L2", txtL2}, {"L1", txtL1},
+            {"D12", txtD12}, {"D11", txtD11}, {"D10", txtD10}, {"D9", txtD9}, {"D8", txtD8}, {"D7", txtD7},
+            {"D6", txtD6}, {"D5", txtD5}, {"D4", txtD4}, {"D3", txtD3}, {"D2", txtD2}, {"D1", txtD1},
+            {"C7", txtC7}, {"C6", txtC6}, {"C5", txtC5}, {"C4", txtC4}, {"C3", txtC3}, {"C2", txtC2}, {"C1", txtC1},
+            {"Observaciones", txtObservacionesPaciente}}
+    End Function
+
+    ''' <summary>
+    ''' Deletes the selected open history with its readings and its treatment.
+    ''' </summary>
+    Private Sub cmdEliminarHC_Click(sender As Object, e As EventArgs) Handles cmdEliminarHC.Click
+
+        If lstDatos.SelectedItems.Count = 0 Then
+            MsgBox(Recurso.Debe_seleccionar_una_historia_clinica_para_eliminar, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If lstDatos.SelectedItems(0).ImageIndex = 1 Then
+            MsgBox(Recurso.No_puede_eliminar_una_historia_clinica_cerrada, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If MsgBox(Recurso.Confirma_eliminar_la_historia_clinica_seleccionada, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            Dim item As ListViewItem = lstDatos.SelectedItems(0)
+            Using conn As New SQLiteConnection(stringConexionSQL)
+                Dim cmd As New SQLiteCommand("DELETE FROM Lecturas WHERE ID_HC = @id; DELETE FROM Tratamientos WHERE ID_HC = @id; DELETE FROM Historias_Clinicas WHERE ID = @id", conn)
+                cmd.Parameters.AddWithValue("@id", Convert.ToInt32(item.Tag))
+                conn.Open()
+                cmd.ExecuteNonQuery()
+            End Using
+            ' Unselecting the row empties the slots and the treatment page through
+            ' lstDatos_SelectedIndexChanged.
+            item.Selected = False
+            lstDatos.Items.Remove(item)
+            Me.Cursor = Cursors.Default
+
+        Catch ex As SQLiteException
+            Me.Cursor = Cursors.Default
+            MsgBox("Error SQL: " & ex.Message, MsgBoxStyle.Exclamation)
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+
+    End Sub
+
+    ''' <summary>
     ''' Application.Exit ends the whole program, not only this form.
     ''' </summary>
     Private Sub mnuClose_Click(sender As Object, e As EventArgs) Handles mnuClose.Click

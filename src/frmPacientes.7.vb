@@ -134,7 +134,7 @@ Partial Public Class frmPacientes
     ''' <summary>
     ''' The calibration tool opens modally, so this screen stays blocked until it closes.
     ''' </summary>
-    Private Sub mnuNeuroCalometro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNeuroCalometro.Click
+    Private Sub mnuNeuroCalometro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNeuroCalometro.Click, cmdNeurocalometro.Click
         Dim f As New frmNeuroCalometro
         f.ShowDialog()
     End Sub
@@ -607,6 +607,39 @@ Partial Public Class frmPacientes
                     cmdAddPost6.Tag = tipoLecturaSeleccionada
                 End If
             End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The four scan buttons open the first pair whose two slots hold no reading, show its panel
+    ''' and take its pre reading through the scan menu's handler of the same kind.
+    ''' </summary>
+    Private Sub cmdEscaneo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEscaneoFosas.Click, cmdEscaneoTotal.Click, cmdEscaneoCervical.Click, cmdEscaneoLumbar.Click
+        If idPaciente = 0 Then
+            MsgBox(My.Resources.Recurso.Debe_seleccionar_un_paciente_antes_de_iniciar_lecturas, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        Dim par As Integer = 1
+        Do While par <= 6 AndAlso (controlDeLectura("cmdAdd", par * 2 - 2).Tag <> "" OrElse controlDeLectura("cmdAdd", par * 2 - 1).Tag <> "")
+            par += 1
+        Loop
+        If par > 6 Then
+            MsgBox(My.Resources.Recurso.No_se_pueden_crear_mas_de_6_pares_de_lecturas, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        panelLecturas.Controls("panelLectura" & par).Visible = True
+        numLecturaSeleccionada = par
+        ordenLecturaSeleccionada = "pre"
+        If sender Is cmdEscaneoFosas Then
+            mnuEscaneoFosas_Click(sender, e)
+        ElseIf sender Is cmdEscaneoTotal Then
+            mnuEscaneoTotal_Click(sender, e)
+        ElseIf sender Is cmdEscaneoCervical Then
+            mnuEscaneoCervical_Click(sender, e)
+        Else
+            mnuEscaneoLumbar_Click(sender, e)
         End If
     End Sub
 #End Region

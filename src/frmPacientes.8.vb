@@ -307,6 +307,19 @@ Partial Public Class frmPacientes
     End Sub
 
     ''' <summary>
+    ''' The X on a pair's panel (lblCloseNN closes pair NN) empties the pair's two slots and hides
+    ''' the panel and its copy on the affections page.
+    ''' </summary>
+    Private Sub lblClose_Click(sender As Object, e As EventArgs) Handles lblClose01.Click, lblClose02.Click, lblClose03.Click, lblClose04.Click, lblClose05.Click, lblClose06.Click
+        Dim par As Integer = CInt(Strings.Right(CType(sender, Label).Name, 2))
+        saveOK = True
+        limpiarLecturas(False, par * 2 - 2)
+        limpiarLecturas(False, par * 2 - 1)
+        panelLecturas.Controls("panelLectura" & par).Visible = False
+        FlowLayoutPanel1.Controls("panelLectura" & par & "_a").Visible = False
+    End Sub
+
+    ''' <summary>
     ''' A new report window opens without blocking on every click, so several can be open at once.
     ''' </summary>
     Private Sub mnuReportePacientes_Click(sender As Object, e As EventArgs) Handles mnuReportePacientes.Click

@@ -203,7 +203,7 @@ Partial Public Class frmPacientes
 
 #End Region
 
-    Private Sub mnuLimpiarCampos_Click(sender As Object, e As EventArgs) Handles mnuLimpiarCampos.Click
+    Private Sub mnuLimpiarCampos_Click(sender As Object, e As EventArgs) Handles mnuLimpiarCampos.Click, cmdLimpiarCampos.Click
         ' The user is asked to confirm only when saveOK is True. Answering No returns before
         ' anything is cleared.
         If saveOK = True Then
@@ -224,6 +224,23 @@ Partial Public Class frmPacientes
         panelLectura4.Visible = False
         panelLectura5.Visible = False
         panelLectura6.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' The menu item checks and unchecks itself on click; the slots' pictures are then drawn again
+    ''' as line or bar charts to match.
+    ''' </summary>
+    Private Sub mnuGraficoLineas_Click(sender As Object, e As EventArgs) Handles mnuGraficoLineas.Click
+        For idOrden = 0 To 11
+            Dim grafico As PictureBox = controlDeLectura("pic", idOrden)
+            Dim grafico_a As PictureBox = controlDeLectura("Pic", idOrden, "_a")
+            If grafico.Image IsNot Nothing Then
+                grafico.Image = dibujarParaVistaPrevia(idOrden, controlDeLectura("cmdAdd", idOrden).Tag, If(mnuGraficoLineas.Checked, 1, 0), False)
+            End If
+            If grafico_a.Image IsNot Nothing Then
+                grafico_a.Image = dibujarParaVistaPrevia(idOrden, grafico_a.Tag, If(mnuGraficoLineas.Checked, 1, 0), False)
+            End If
+        Next
     End Sub
 
     ''' <summary>
