@@ -100,7 +100,7 @@ Partial Public Class frmPacientes
         txtObservacionesPaciente.Text = ""
         cboSexo.SelectedIndex = 0
         ' The picker gets today at midnight.
-        dtFechaNacimiento.Value = Today
+        dtFechaNacimiento.Value = Now.Date
 
         lstDatos.Items.Clear()
 
