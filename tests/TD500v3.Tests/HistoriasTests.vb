@@ -4,9 +4,7 @@ Public Class HistoriasTests
     ''' reports no selection until its page has been shown.
     ''' </summary>
     Private Function Ventana() As frmPacientes
-        AbrirBaseNueva()
-        Dim f As New frmPacientes
-        f.Show()
+        Dim f = VentanaNueva()
         f.tabPacientes.SelectedTab = f.tabHistoriaClinica
         Return f
     End Function
@@ -38,6 +36,11 @@ Public Class HistoriasTests
             conexion.Open()
             Return CInt(New SQLiteCommand("SELECT Count(*) FROM " & tabla, conexion).ExecuteScalar())
         End Using
+    End Function
+
+    ''' <summary>What Responder sees of message boxes showing these texts.</summary>
+    Private Function Avisos(ParamArray textos As String()) As String()
+        Return textos.Select(Function(t) "TD500v3: " & t).ToArray()
     End Function
 
     Private Sub Reelegir(f As frmPacientes)
@@ -81,13 +84,13 @@ Public Class HistoriasTests
             Guardar(f, f.cmdGuardarLecturas)
             f.txtOCC.Text = "C1"
             f.cboTipoTratamiento.SelectedIndex = 1
-            Guardar(f, f.cmdGuardarTatamiento)
+            Assert.Equal(Avisos(Recurso.Confirma_registrar_tratamiento, Recurso.El_tratamiento_fue_registroado_correctamente), Guardar(f, f.cmdGuardarTatamiento))
             Reelegir(f)
             Assert.Equal("C1", f.txtOCC.Text)
             Assert.Equal(1, f.cboTipoTratamiento.SelectedIndex)
-            Assert.Equal(Global.TD500v3.My.Resources.Recurso.Listado, f.lstDatos.Items(0).SubItems(1).Text)
+            Assert.Equal(Recurso.Listado, f.lstDatos.Items(0).SubItems(1).Text)
             f.txtOCC.Text = "C2"
-            Guardar(f, f.cmdGuardarTatamiento)
+            Assert.Equal(Avisos(Recurso.Confirma_modificar_los_datos_del_tratamiento_seleccionado, Recurso.Tratamiento_modificado_correctamente), Guardar(f, f.cmdGuardarTatamiento))
             Reelegir(f)
             Assert.Equal("C2", f.txtOCC.Text)
             Assert.Equal(1, Contar("Tratamientos"))
@@ -134,9 +137,10 @@ Public Class HistoriasTests
                 f.Controls.Find("cmdAddPost" & par, True)(0).Tag = "total"
             Next
             vistos.AddRange(Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK))
-            ' One box each; the closed history's save asks to confirm, then whether to open a new one.
-            Dim ok = "TD500v3: OK", siNo = "TD500v3: Yes No"
-            Assert.Equal({ok, ok, ok, ok, ok, ok, ok, siNo, siNo, ok}, vistos)
+            Assert.Equal(Avisos(Recurso.Debe_seleccionar_un_paciente_antes_de_guardarLlecturas, Recurso.Debe_seleccionar_un_paciente_antes_de_guardar_tratamiento,
+                                Recurso.Debe_seleccionar_un_paciente_antes_de_iniciar_lecturas, Recurso.Debe_seleccionar_una_historia_clinica_para_eliminar,
+                                Recurso.No_ha_seleccionado_o_creado_una_historia_clinica, Recurso.Historia_clinica_cerrada, Recurso.No_puede_eliminar_una_historia_clinica_cerrada,
+                                Recurso.Confirma_guardar_lecturas, Recurso.Historia_clinica_cerrada_desea_crear_una_nueva, Recurso.No_se_pueden_crear_mas_de_6_pares_de_lecturas), vistos)
             Assert.Equal(1, Contar("Historias_Clinicas"))
             Assert.Equal(0, Contar("Tratamientos"))
         End Using
