@@ -52,10 +52,13 @@ Public Module Entorno
     Public Function Responder(ByVal accion As Action, ParamArray respuestas As DialogResult()) As List(Of String)
         Dim vistos As New List(Of String)
         Dim pendientes As New Queue(Of DialogResult)(respuestas)
+        ' A dialog already answered may still be on screen at the next tick: it is not answered twice.
+        Dim respondido As Form = Nothing
         Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler reloj.Tick, Sub()
                                    Dim dialogo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                                   If pendientes.Count = 0 OrElse dialogo Is Nothing Then Return
+                                   If pendientes.Count = 0 OrElse dialogo Is Nothing OrElse dialogo Is respondido Then Return
+                                   respondido = dialogo
                                    ' Mono's MessageBox draws its text itself and keeps it in msgbox_text.
                                    Dim mensaje = dialogo.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                    vistos.Add(dialogo.Text & ": " & If(mensaje IsNot Nothing, CStr(mensaje.GetValue(dialogo)), String.Join(" ", dialogo.Controls.Cast(Of Control).Select(Function(c) c.Text))))
