@@ -99,7 +99,7 @@ Partial Public Class frmPacientes
         txtObservaciones.Text = ""
         txtObservacionesPaciente.Text = ""
         cboSexo.SelectedIndex = 0
-        ' Only the date part is kept, so the picker gets today at midnight.
+        ' The picker gets today at midnight.
         dtFechaNacimiento.Value = Now.Date
 
         lstDatos.Items.Clear()

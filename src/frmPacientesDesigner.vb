@@ -2060,8 +2060,7 @@ Partial Class frmPacientes
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(130, 32)
         Me.Button1.TabIndex = 6
-        Me.Button1.Text = "Button1"
-        Me.Button1.Visible = False
+        Me.Button1.Text = "Verificar scanner"
         '
         'cmdGuardarLecturas
         '
@@ -2664,7 +2663,7 @@ Partial Class frmPacientes
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCystalReportsToolStripMenuItem})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCystalReportsToolStripMenuItem})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "Herramientas"
         '
@@ -2675,9 +2674,8 @@ Partial Class frmPacientes
         '
         'ToolStripMenuItem8
         '
-        Me.ToolStripMenuItem8.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem})
         Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Text = "Base de datos"
+        Me.ToolStripMenuItem8.Text = "Conexión con base de datos"
         '
         'BackUpBaseDeDatosToolStripMenuItem
         '
