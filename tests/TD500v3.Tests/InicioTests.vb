@@ -5,7 +5,7 @@ Public Class InicioTests
     <Fact>
     Public Sub El_programa_arranca_por_Inicio_abre_la_ventana_en_el_idioma_guardado_y_termina_al_cerrarla()
         AbrirBaseNueva()
-        SaveSetting(Application.ProductName, "Config", "Idioma", "en-US")
+        SaveSetting(Programa, "Config", "Idioma", "en-US")
         Dim culturas = {Thread.CurrentThread.CurrentCulture, Thread.CurrentThread.CurrentUICulture}
         Dim inicioOculto As Boolean, archivo As String = Nothing, activar As Boolean
         ' The main window Inicio shows: its default instance.
@@ -20,7 +20,7 @@ Public Class InicioTests
         Try
             Call New Global.TD500v3.My.MyApplication().Run({})
         Finally
-            SaveSetting(Application.ProductName, "Config", "Idioma", "es-AR")
+            SaveSetting(Programa, "Config", "Idioma", "es-AR")
             Thread.CurrentThread.CurrentCulture = culturas(0)
             Thread.CurrentThread.CurrentUICulture = culturas(1)
         End Try

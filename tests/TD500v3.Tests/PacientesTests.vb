@@ -1,29 +1,16 @@
 Public Class PacientesTests
-    ''' <summary>The main window as the program opens it, on a new database.</summary>
-    Private Function Ventana() As frmPacientes
-        AbrirBaseNueva()
-        Dim f As New frmPacientes
-        f.Show()
-        Return f
-    End Function
-
     ''' <summary>Archivo > Abrir: types filtro in the dialog's search box and opens the patient found.</summary>
     Private Sub Abrir(ByVal f As frmPacientes, ByVal filtro As String)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.OfType(Of frmPacientesAbrir)().FirstOrDefault(Function(x) x.Visible)
-                                   If d Is Nothing Then Return
-                                   reloj.Stop()
-                                   d.txtNombre.Text = filtro
-                                   If d.gridPacientes.SelectedRows.Count = 1 Then d.cmdOpen.PerformClick() Else d.Close()
-                               End Sub
-        reloj.Start()
-        f.mnuOpen.PerformClick()
+        EnDialogo(Of frmPacientesAbrir)(AddressOf f.mnuOpen.PerformClick,
+                                       Sub(d)
+                                           d.txtNombre.Text = filtro
+                                           If d.gridPacientes.SelectedRows.Count = 1 Then d.cmdOpen.PerformClick() Else d.Close()
+                                       End Sub)
     End Sub
 
     <Fact>
     Public Sub Un_paciente_nuevo_se_guarda_se_encuentra_por_nombre_y_por_dni_se_modifica_y_se_elimina()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             f.txtNombre.Text = "Ana Gómez"
             f.txtDni.Text = "28123456"
             f.txtLocalidad.Text = "Rosario"
@@ -51,20 +38,19 @@ Public Class PacientesTests
 
     <Fact>
     Public Sub Sin_nombre_no_se_guarda_y_lo_avisa()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             f.txtNombre.Text = "  "
-            Dim vistos = Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.OK, DialogResult.OK)
-            Assert.Equal({"TD500v3: OK"}, vistos)
+            Assert.Equal({"TD500v3: " & Recurso.Debe_ingresar_al_menos_el_nombre_del_paciente}, Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.OK))
             Assert.Equal(0, ultimoID("Pacientes"))
         End Using
     End Sub
 
     <Fact>
     Public Sub Un_nombre_repetido_se_guarda_solo_si_se_confirma()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             f.txtNombre.Text = "Luis"
             Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
-            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.No)
+            Assert.Equal({"TD500v3: " & Recurso.El_paciente_ya_existe_desea_continuar_de_todos_modos}, Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.No))
             Assert.Equal(1, ultimoID("Pacientes"))
             Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
             Assert.Equal(2, ultimoID("Pacientes"))
