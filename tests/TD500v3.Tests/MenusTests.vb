@@ -67,7 +67,8 @@ Public Class MenusTests
         Using f = VentanaNueva()
             Dim vistos = Responder(AddressOf f.CompilacionToolStripMenuItem.PerformClick, DialogResult.OK)
             Assert.Contains(versionScanner, vistos.Single())
-            Assert.Contains(Application.ProductVersion, vistos.Single())
+            Dim version = GetType(frmPacientes).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False).Cast(Of Reflection.AssemblyInformationalVersionAttribute).Single().InformationalVersion
+            Assert.Contains(Programa & " " & version, vistos.Single())
         End Using
     End Sub
 
