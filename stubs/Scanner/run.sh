@@ -13,9 +13,11 @@ gcc -shared -fPIC -o bin/libmodemctl.so modemctl.c -ldl
 modem=$PWD/bin/libmodemctl.so
 programa=$(realpath ../../src/bin/Debug/net48)
 cp bin/Debug/net48/StandIns.Scanner.exe "$programa/"
-./puerto.sh /dev/ttyUSB0 "$programa/StandIns.Scanner.exe" "$pasos" $2 &
+./puerto.sh /dev/ttyUSB0 "$PWD/bin/Debug/net48/StandIns.Scanner.exe" "$pasos" $2 &
 trap "kill $!" EXIT
 cd "$programa"
 # frmverificador logs each reading to c:\logCYVINIX\LOG.txt, which Mono takes as relative to the working folder.
 mkdir -p "c:/logCYVINIX"
 LD_PRELOAD=$modem MONO_IOMAP=all mono StandIns.Scanner.exe --lanzar TD500v3.exe
+# The first start restarts the program (Application.Restart): keep the device while it runs.
+while sleep 1 && fuser -s StandIns.Scanner.exe 2>/dev/null; do :; done
