@@ -30,13 +30,18 @@ Public Module Entorno
 
     ''' <summary>Runs accion and, once it shows a form of type T, hands that form to enDialogo.</summary>
     Public Sub EnDialogo(Of T As Form)(ByVal accion As Action, ByVal enDialogo As Action(Of T))
+        ConReloj(accion, Sub(reloj, e)
+                             Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                             If d Is Nothing Then Return
+                             CType(reloj, Windows.Forms.Timer).Stop()
+                             enDialogo(d)
+                         End Sub)
+    End Sub
+
+    ''' <summary>Runs accion while a timer calls alTick every 200 ms.</summary>
+    Private Sub ConReloj(ByVal accion As Action, ByVal alTick As EventHandler)
         Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                   If d Is Nothing Then Return
-                                   reloj.Stop()
-                                   enDialogo(d)
-                               End Sub
+        AddHandler reloj.Tick, alTick
         reloj.Start()
         Try
             accion()
@@ -54,22 +59,23 @@ Public Module Entorno
         Dim pendientes As New Queue(Of DialogResult)(respuestas)
         ' A dialog already answered may still be on screen at the next tick: it is not answered twice.
         Dim respondido As Form = Nothing
-        Dim reloj As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   Dim dialogo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                                   If pendientes.Count = 0 OrElse dialogo Is Nothing OrElse dialogo Is respondido Then Return
-                                   respondido = dialogo
-                                   ' Mono's MessageBox draws its text itself and keeps it in msgbox_text.
-                                   Dim mensaje = dialogo.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   vistos.Add(dialogo.Text & ": " & If(mensaje IsNot Nothing, CStr(mensaje.GetValue(dialogo)), String.Join(" ", dialogo.Controls.Cast(Of Control).Select(Function(c) c.Text))))
-                                   dialogo.DialogResult = pendientes.Dequeue()
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Stop()
-        End Try
+        ConReloj(accion, Sub()
+                             Dim dialogo = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                             If pendientes.Count = 0 OrElse dialogo Is Nothing OrElse dialogo Is respondido Then Return
+                             respondido = dialogo
+                             ' Mono's MessageBox draws its text itself and keeps it in msgbox_text.
+                             Dim mensaje = dialogo.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                             vistos.Add(dialogo.Text & ": " & If(mensaje IsNot Nothing, CStr(mensaje.GetValue(dialogo)), String.Join(" ", dialogo.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                             dialogo.DialogResult = pendientes.Dequeue()
+                         End Sub)
         Return vistos
+    End Function
+
+    ''' <summary>Counts the rows of tabla in the open database that meet donde (a WHERE clause, or nothing).</summary>
+    Public Function Contar(ByVal tabla As String, Optional ByVal donde As String = "") As Integer
+        Using conexion As New SQLiteConnection(stringConexionSQL)
+            conexion.Open()
+            Return CInt(New SQLiteCommand("SELECT Count(*) FROM " & tabla & " " & donde, conexion).ExecuteScalar())
+        End Using
     End Function
 End Module

@@ -31,13 +31,6 @@ Public Class HistoriasTests
         Return Responder(Sub() Pulsar(boton), DialogResult.Yes, DialogResult.OK)
     End Function
 
-    Private Function Contar(tabla As String) As Integer
-        Using conexion As New SQLiteConnection(stringConexionSQL)
-            conexion.Open()
-            Return CInt(New SQLiteCommand("SELECT Count(*) FROM " & tabla, conexion).ExecuteScalar())
-        End Using
-    End Function
-
     ''' <summary>What Responder sees of message boxes showing these texts.</summary>
     Private Function Avisos(ParamArray textos As String()) As String()
         Return textos.Select(Function(t) "TD500v3: " & t).ToArray()

@@ -1,12 +1,5 @@
 ''' <summary>The main window's menus that open the program's other parts.</summary>
 Public Class MenusTests
-    Private Function Contar(ByVal consulta As String) As Integer
-        Using conexion As New SQLiteConnection(stringConexionSQL)
-            conexion.Open()
-            Return CInt(New SQLiteCommand(consulta, conexion).ExecuteScalar())
-        End Using
-    End Function
-
     <Fact>
     Public Sub Profesional_guarda_los_datos_del_profesional()
         Using f = VentanaNueva()
@@ -16,7 +9,7 @@ Public Class MenusTests
                                              Responder(AddressOf d.cmdNuevo.PerformClick, DialogResult.OK)
                                              d.Close()
                                          End Sub)
-            Assert.Equal(1, Contar("SELECT Count(*) FROM Profesionales WHERE Nombre = 'Dra. Paz'"))
+            Assert.Equal(1, Contar("Profesionales", "WHERE Nombre = 'Dra. Paz'"))
         End Using
     End Sub
 
@@ -39,7 +32,7 @@ Public Class MenusTests
                                                d.txtRuta.Text = carpeta
                                                d.cmdImportar.PerformClick()
                                            End Sub)
-            Assert.Equal(0, Contar("SELECT Count(*) FROM Pacientes"))
+            Assert.Equal(0, Contar("Pacientes"))
             Assert.Equal("", f.txtNombre.Text)
         End Using
     End Sub
@@ -55,7 +48,7 @@ Public Class MenusTests
                                                        d.cmdSave.PerformClick()
                                                    End Sub)
                 Assert.Equal(ruta, RutaBase)
-                Assert.Equal(0, Contar("SELECT Count(*) FROM Pacientes"))
+                Assert.Equal(0, Contar("Pacientes"))
             Finally
                 DeleteSetting(Programa, "Config", "Path")
             End Try
