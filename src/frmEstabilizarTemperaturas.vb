@@ -256,9 +256,9 @@ no_locate:
 
     Private Sub timerEstabilizador_Tick(sender As Object, e As EventArgs) Handles timerEstabilizador.Tick
         Try
-            totalTempIZQ = totalTempIZQ + tempIZQsinDelta
-            totalTempDER = totalTempDER + tempDERsinDelta
             If contTimer < 30 Then
+                totalTempIZQ = totalTempIZQ + tempIZQsinDelta
+                totalTempDER = totalTempDER + tempDERsinDelta
                 contTimer = contTimer + 1
                 toolProgBar.Value = contTimer
             Else

@@ -15,6 +15,9 @@ Public Module Entorno
     ''' <summary>Runs modFunctions.main() past the first start, on a new copy of the seed database.</summary>
     Public Sub AbrirBaseNueva()
         SaveSetting(Programa, "Config", "First", "0")
+        ' No scanner port chosen yet, as on a new machine.
+        SaveSetting(Programa, "Config", "PortCOM", "")
+        SaveSetting(Programa, "Config", "AutoPort", "0")
         Assert.True(modFunctions.main())
         File.Delete(RutaBase)
         Assert.True(modFunctions.main())

@@ -4,9 +4,8 @@ Imports TD500v3.My.Resources
 Public Class EscaneosTests
     ''' <summary>The main window with patient Ana, on its scans page, the scanner sending pasos.</summary>
     Private Function Ventana() As frmPacientes
-        SaveSetting(Programa, "Config", "PortCOM", Escaner.Puerto)
-        SaveSetting(Programa, "Config", "AutoPort", "0")
         Dim f = VentanaNueva()
+        SaveSetting(Programa, "Config", "PortCOM", Escaner.Puerto)
         f.txtNombre.Text = "Ana"
         Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
         f.tabPacientes.SelectedTab = f.tabEscaneos

@@ -137,7 +137,7 @@ Public Class ScannerTests
                 Assert.True(Escaner.Esperar(Function() Grados(f.lblTempIzq) = 36.4 AndAlso Grados(f.lblTempDer) = 36.0))
                 f.timerEstabilizador.Interval = 100
                 Assert.EndsWith(Recurso.Estabilizacion_de_temperatura_correcta, Escaner.Aviso(AddressOf f.cmdOk.PerformClick))
-                Assert.Equal(0.2, obtenerDelta(), 1)
+                Assert.Equal(0.2, obtenerDelta(), 2)
             End Using
             Using f As New frmNeuroCalometro
                 f.Show()
