@@ -27,10 +27,11 @@ Public Class registro
             ' day 5 and month 3 give "5/3/" followed by the four-digit year.
             FechaInstalacion = code_FECHA(DateAndTime.Day(Now) & "/" & Month(Now) & "/" & Year(Now))
             Dim frmActivar As New Activar
-            ' This form is only hidden while Activar runs modally; nothing here shows or closes it
-            ' again after the dialog returns.
+            ' This form is hidden while Activar runs modally and closed when the dialog returns:
+            ' Mono keeps a hidden dialog's modal loop running, with the main window disabled.
             Me.Hide()
             frmActivar.ShowDialog()
+            Me.Close()
 
         Else
             ' Without a connection nothing is recorded, this form stays open and the accept button

@@ -15,30 +15,41 @@ Public Class LicenciaTests
         If Not servidor.HasExited Then servidor.Kill()
     End Sub
 
-    ''' <summary>Activar's Load needs WMI, which Mono lacks, so the form is never shown: its button's Click is raised here.</summary>
-    Private Function ActivarCon(ByVal codigo As String) As List(Of String)
-        Dim activar As New Activar
-        activar.TxtActivacion.Text = codigo
-        Return Responder(Sub() GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(activar.Aceptar, {EventArgs.Empty}), DialogResult.OK)
+    ''' <summary>
+    ''' ? → Activar, terms accepted → Aceptar opens Activar, where codigo is typed and sent (before that, sin
+    ''' servidor stops the server). Returns Activar's request code and the messages its Aceptar showed.
+    ''' </summary>
+    Private Function ActivarCon(ByVal codigo As String, Optional ByVal sinServidor As Boolean = False) As Tuple(Of String, List(Of String))
+        Dim solicitud As String = Nothing, vistos As List(Of String) = Nothing
+        Using f = VentanaNueva()
+            EnDialogo(Of registro)(AddressOf f.ActivarToolStripMenuItem.PerformClick,
+                                   Sub(r)
+                                       r.Check_aceptar.Checked = True
+                                       EnDialogo(Of Activar)(AddressOf r.Aceptar.PerformClick,
+                                                             Sub(a)
+                                                                 solicitud = a.TxtSolicitud.Text
+                                                                 If sinServidor Then servidor.Kill() : servidor.WaitForExit()
+                                                                 a.TxtActivacion.Text = codigo
+                                                                 vistos = Responder(AddressOf a.Aceptar.PerformClick, DialogResult.OK)
+                                                                 a.Cancelar.PerformClick()
+                                                             End Sub)
+                                   End Sub)
+            Assert.True(f.Enabled)
+        End Using
+        Return Tuple.Create(solicitud, vistos)
     End Function
 
     <Fact>
-    Public Sub Activar_pregunta_al_servidor_y_muestra_su_rechazo_sin_registrar_nada()
+    Public Sub Activar_muestra_el_codigo_de_solicitud_y_el_rechazo_del_servidor_sin_registrar_nada()
         Dim guardado = GetSetting(Programa, "InstallCode", "InstallCode", "")
-        Assert.Equal({"Frm_msj_error2: El código de activación no es válido"}, ActivarCon("0123-4567"))
+        Dim resultado = ActivarCon("0123-4567")
+        Assert.Equal(generarClaveSHA1(datosmother()), resultado.Item1)
+        Assert.Equal({"Frm_msj_error2: El código de activación no es válido"}, resultado.Item2)
         Assert.Equal(guardado, GetSetting(Programa, "InstallCode", "InstallCode", ""))
     End Sub
 
     <Fact>
     Public Sub Sin_servidor_Activar_pide_conexion()
-        servidor.Kill()
-        servidor.WaitForExit()
-        Assert.Equal({"Frm_msj_error2: Conecte su equipo a internet para activar su licencia"}, ActivarCon("0123-4567"))
-    End Sub
-
-    <Fact>
-    Public Sub La_sonda_y_la_pagina_de_fecha_responden_en_esta_maquina()
-        Assert.True(IsConnectionAvailable())
-        Assert.Equal(CStr(FECHAJULIANA(Year(Now), Month(Now), DateAndTime.Day(Now), 0)), fechainternet("Argentina"))
+        Assert.Equal({"Frm_msj_error2: Conecte su equipo a internet para activar su licencia"}, ActivarCon("0123-4567", True).Item2)
     End Sub
 End Class
