@@ -66,10 +66,11 @@ Public Class MenusTests
     End Sub
 
     <Fact>
-    Public Sub Instalar_driver_confirma_y_muestra_el_resultado_del_instalador()
+    Public Sub Instalar_driver_confirma_e_instala_el_paquete_que_esta_junto_al_programa()
         Using f = VentanaNueva()
             Dim vistos = Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.Yes, DialogResult.OK)
-            Assert.Contains("No .inf files provided", vistos.Last())
+            Assert.Equal(Programa & ": Complete: Driver installation successful.", vistos.Last())
+            Assert.Equal(1, Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.No, DialogResult.OK).Count)
         End Using
     End Sub
 
