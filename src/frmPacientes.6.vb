@@ -214,7 +214,7 @@ Partial Public Class frmPacientes
 
     End Sub
 
-    Private Sub mnuOpen_Click(sender As Object, e As EventArgs) Handles mnuOpen.Click
+    Private Sub mnuOpen_Click(sender As Object, e As EventArgs) Handles mnuOpen.Click, mnuAbrirPaciente.Click
 
         ' When saveOK is True the user is warned that readings are unsaved. Answering No cancels
         ' the open.

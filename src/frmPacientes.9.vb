@@ -203,7 +203,7 @@ Partial Public Class frmPacientes
 
 #End Region
 
-    Private Sub mnuLimpiarCampos_Click(sender As Object, e As EventArgs) Handles mnuLimpiarCampos.Click, cmdLimpiarCampos.Click
+    Private Sub mnuLimpiarCampos_Click(sender As Object, e As EventArgs) Handles mnuLimpiarCampos.Click, cmdLimpiarCampos.Click, mnuNuevoPaciente.Click
         ' The user is asked to confirm only when saveOK is True. Answering No returns before
         ' anything is cleared.
         If saveOK = True Then

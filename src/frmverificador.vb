@@ -219,10 +219,10 @@ salirFor:
 
     Private Sub timerEstabilizador_Tick(sender As Object, e As EventArgs) Handles timerEstabilizador.Tick
         Try
+            totalTempIZQ = totalTempIZQ + tempIZQsinDelta
+            totalTempDER = totalTempDER + tempDERsinDelta
             ' contTimer runs 0 to 30, matching the progress bar Maximum set in cmdOk_Click.
             If contTimer < 30 Then
-                totalTempIZQ = totalTempIZQ + tempIZQsinDelta
-                totalTempDER = totalTempDER + tempDERsinDelta
                 contTimer = contTimer + 1
                 toolProgBar.Value = contTimer
             Else

@@ -4,8 +4,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
     Public MustInherit Class Shape
         Public Property Name As String
         Public Property BorderWidth As Integer = 1
-        Public Property BorderColor As Color = SystemColors.WindowText
-        Public Property Parent As ShapeContainer
         Public MustOverride Sub Dibujar(ByVal g As Graphics)
     End Class
 
@@ -17,7 +15,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
         Public Property Y2 As Integer
 
         Public Overrides Sub Dibujar(ByVal g As Graphics)
-            Using lapiz As New Pen(BorderColor, BorderWidth)
+            Using lapiz As New Pen(SystemColors.WindowText, BorderWidth)
                 g.DrawLine(lapiz, X1, Y1, X2, Y2)
             End Using
         End Sub
@@ -30,9 +28,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
             contenedor = owner
         End Sub
         Public Overloads Sub AddRange(ByVal shapes As Shape())
-            For Each s In shapes
-                s.Parent = contenedor
-            Next
             MyBase.AddRange(shapes)
             If contenedor.Parent IsNot Nothing Then contenedor.Parent.Invalidate()
         End Sub

@@ -1,4 +1,4 @@
-' Stand-in for the scanner (issue 4): the device. It runs all the time and, several times a second,
+' Stand-in for the scanner: the device. It runs all the time and, several times a second,
 ' sends every port open on it (puerto.sh joins each opening of the port to its Unix socket) a line
 ' in the format the forms read, "0,0,flag,left raw,right raw,0,0,id", with
 ' raw = (temperature + 273.16) / 0.02. Like a serial port, a port reads only what is sent while open.

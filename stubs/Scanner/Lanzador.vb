@@ -1,4 +1,4 @@
-' Stand-in for the scanner (issue 4): what Windows' serial driver does and Mono's SerialPort does not.
+' Stand-in for the scanner: what Windows' serial driver does and Mono's SerialPort does not.
 ' Mono never raises SerialPort.DataReceived; Avisos watches the SerialPorts of the open forms and,
 ' while one is open with bytes waiting, calls Mono's internal OnDataReceived on a worker thread,
 ' one call at a time per port, as .NET does. Lanzar runs the program with Avisos in its own domain.

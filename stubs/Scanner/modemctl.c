@@ -1,4 +1,4 @@
-/* Stand-in part for issue 4: LD_PRELOAD library that lets Mono's SerialPort open a pseudo-terminal.
+/* Stand-in part for the scanner: LD_PRELOAD library that lets Mono's SerialPort open a pseudo-terminal.
    A pty refuses the modem-control ioctls Mono uses for DTR/RTS; this answers those four with success. */
 #define _GNU_SOURCE
 #include <dlfcn.h>

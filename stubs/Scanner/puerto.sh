@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Stand-in for the scanner (issue 4): puts the device on the serial port LINK. The device runs all
+# Stand-in for the scanner: puts the device on the serial port LINK. The device runs all
 # the time on a Unix socket; each time a program opens the port, a new socat pty at LINK joins it
 # to the device until the port is closed, so, as with a serial port, nothing sent while the port
 # was closed is read later.

@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Stand-in for the scanner (issue 4): starts TD500v3 with the scanner stand-in. Builds the program,
+# Stand-in for the scanner: starts TD500v3 with the scanner stand-in. Builds the program,
 # the device and the modem-control library, puts the device on /dev/ttyUSB0, then runs the program
 # under Mono, from its folder, through the launcher that raises DataReceived (copied beside the
 # program, so that Application.StartupPath stays the program's folder).

@@ -13,27 +13,44 @@ Public Class MenusTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Backup_y_restauracion_copian_la_base_y_la_ventana_queda_vacia()
-        Dim carpeta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(carpeta)
-        Using f = VentanaNueva()
-            EnDialogo(Of frmbkBaseDatos)(AddressOf f.BackUpBaseDeDatosToolStripMenuItem.PerformClick,
-                                         Sub(d)
-                                             d.txtRuta.Text = carpeta
-                                             d.cmdImportar.PerformClick()
-                                         End Sub)
-            Assert.True(File.Exists(Path.Combine(carpeta, "database.sqlite")))
-
-            f.txtNombre.Text = "Ana"
-            Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
-            EnDialogo(Of frmRestBaseDatos)(AddressOf f.RestaurarBaseDeDatosToolStripMenuItem.PerformClick,
+    ''' <summary>Herramientas > Conexión con base de datos: chooses ruta, a new database, which main() then opens.</summary>
+    Private Sub Conectar(ByVal f As frmPacientes, ByVal ruta As String)
+        EnDialogo(Of frmConexionBaseDatos)(AddressOf f.ToolStripMenuItem8.PerformClick,
                                            Sub(d)
-                                               d.txtRuta.Text = carpeta
-                                               d.cmdImportar.PerformClick()
+                                               d.txtPath.Text = ruta
+                                               d.cmdSave.PerformClick()
                                            End Sub)
-            Assert.Equal(0, Contar("Pacientes"))
-            Assert.Equal("", f.txtNombre.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Backup_y_restauracion_copian_la_base_conectada_y_la_ventana_queda_vacia()
+        Dim carpeta = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Using f = VentanaNueva()
+            Try
+                Conectar(f, Path.Combine(carpeta, "conectada.sqlite"))
+                f.txtNombre.Text = "Ana"
+                f.txtDni.Text = "30111222"
+                f.txtDireccion.Text = "Mitre 100"
+                Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
+                EnDialogo(Of frmbkBaseDatos)(AddressOf f.BackUpBaseDeDatosToolStripMenuItem.PerformClick,
+                                             Sub(d)
+                                                 d.txtRuta.Text = carpeta
+                                                 d.cmdImportar.PerformClick()
+                                             End Sub)
+
+                f.txtDireccion.Text = "Sarmiento 5"
+                Responder(AddressOf f.cmdModificar.PerformClick, DialogResult.Yes, DialogResult.OK)
+                EnDialogo(Of frmRestBaseDatos)(AddressOf f.RestaurarBaseDeDatosToolStripMenuItem.PerformClick,
+                                               Sub(d)
+                                                   d.txtRuta.Text = carpeta
+                                                   d.cmdImportar.PerformClick()
+                                               End Sub)
+                Assert.Equal(Path.Combine(carpeta, "conectada.sqlite"), RutaBase)
+                Assert.Equal("Mitre 100", obtenerDato("Pacientes", "Direccion", "30111222", "Dni", False))
+                Assert.Equal("", f.txtNombre.Text)
+            Finally
+                DeleteSetting(Programa, "Config", "Path")
+            End Try
         End Using
     End Sub
 
@@ -42,11 +59,7 @@ Public Class MenusTests
         Dim ruta = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".sqlite")
         Using f = VentanaNueva()
             Try
-                EnDialogo(Of frmConexionBaseDatos)(AddressOf f.ToolStripMenuItem8.PerformClick,
-                                                   Sub(d)
-                                                       d.txtPath.Text = ruta
-                                                       d.cmdSave.PerformClick()
-                                                   End Sub)
+                Conectar(f, ruta)
                 Assert.Equal(ruta, RutaBase)
                 Assert.Equal(0, Contar("Pacientes"))
             Finally

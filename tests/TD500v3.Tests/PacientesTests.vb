@@ -1,7 +1,7 @@
 Public Class PacientesTests
-    ''' <summary>Archivo > Abrir: types filtro in the dialog's search box and opens the patient found.</summary>
-    Private Sub Abrir(ByVal f As frmPacientes, ByVal filtro As String)
-        EnDialogo(Of frmPacientesAbrir)(AddressOf f.mnuOpen.PerformClick,
+    ''' <summary>Archivo > Abrir (or its tool-strip button): types filtro in the dialog's search box and opens the patient found.</summary>
+    Private Sub Abrir(ByVal abrirPaciente As ToolStripItem, ByVal filtro As String)
+        EnDialogo(Of frmPacientesAbrir)(AddressOf abrirPaciente.PerformClick,
                                        Sub(d)
                                            d.txtNombre.Text = filtro
                                            If d.gridPacientes.SelectedRows.Count = 1 Then d.cmdOpen.PerformClick() Else d.Close()
@@ -19,10 +19,11 @@ Public Class PacientesTests
             Assert.Equal("Ana Gómez -  - Rosario", f.lblPacienteSeleccionado.Text)
 
             f.mnuLimpiarCampos.PerformClick()
-            Abrir(f, "Gómez")
+            Abrir(f.mnuOpen, "Gómez")
             Assert.Equal("28123456", f.txtDni.Text)
-            f.mnuLimpiarCampos.PerformClick()
-            Abrir(f, "28123456")
+            f.mnuNuevoPaciente.PerformClick()
+            Assert.Equal("", f.txtDni.Text)
+            Abrir(f.mnuAbrirPaciente, "28123456")
             Assert.Equal("Ana Gómez", f.txtNombre.Text)
 
             f.txtDireccion.Text = "Mitre 100"
