@@ -73,7 +73,7 @@ Partial Class frmNeuroCalometro
         Me.lblTempDer.ForeColor = System.Drawing.Color.Blue
         Me.lblTempDer.Location = New System.Drawing.Point(421, 234)
         Me.lblTempDer.Name = "lblTempDer"
-        Me.lblTempDer.Size = New System.Drawing.Size(242, 38)
+        Me.lblTempDer.Size = New System.Drawing.Size(242, 44)
         Me.lblTempDer.TabIndex = 4
         Me.lblTempDer.Text = "0"
         Me.lblTempDer.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -84,7 +84,7 @@ Partial Class frmNeuroCalometro
         Me.lblTempIzq.ForeColor = System.Drawing.Color.Blue
         Me.lblTempIzq.Location = New System.Drawing.Point(28, 234)
         Me.lblTempIzq.Name = "lblTempIzq"
-        Me.lblTempIzq.Size = New System.Drawing.Size(232, 38)
+        Me.lblTempIzq.Size = New System.Drawing.Size(232, 44)
         Me.lblTempIzq.TabIndex = 3
         Me.lblTempIzq.Text = "0"
         Me.lblTempIzq.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

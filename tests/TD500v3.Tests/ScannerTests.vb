@@ -112,8 +112,14 @@ Public Class ScannerTests
             Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 + 111))
             Assert.Equal({36.5, 36.0}, {Grados(f.lblTempIzq), Grados(f.lblTempDer)})
             Assert.Equal("Dispositivo conectado en " & Escaner.Puerto, f.toolState.Text)
+            ' The alarm starts past any threshold (0.4 to 1.0) and stops under it.
+            Dim suena = Function() CBool(GetType(frmNeuroCalometro).GetField("isPlay", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+            escaner.Enviar("37.2 36.0 1")
+            Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 + 266))
+            Assert.True(suena())
             escaner.Enviar("36.0 36.5 1")
             Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 - 111))
+            Assert.False(suena())
         End Using
         Using o As New frmNeuroCalometroOpciones
             o.Show()
