@@ -83,7 +83,7 @@ Public Class frmLecturaSeleccionada
             End If
             'Datos paciente para encabezado
             Dim cmdPaciente As New SQLite.SQLiteCommand("SELECT * FROM Pacientes WHERE ID = @id", cn)
-            cmdPaciente.Parameters.AddWithValue("@id", idPacienteSeleccionado)
+            cmdPaciente.Parameters.AddWithValue("@id", Application.OpenForms.OfType(Of frmPacientes)().First().idPaciente)
             Dim daPaciente As New SQLite.SQLiteDataAdapter(cmdPaciente)
             result = New DataTable
             daPaciente.Fill(result)
@@ -92,10 +92,11 @@ Public Class frmLecturaSeleccionada
                 Dr("DNI_Paciente") = result.Rows(0)("Dni")
                 Dr("Fecha_Nacimiento_Paciente") = result.Rows(0)("Nacimiento")
                 Dim edad As Integer
-                ' DateDiff by year counts calendar-year boundaries crossed, not birthdays, e.g.
-                ' born in December and read the next January gives 1, so edad is 0.
-                edad = DateDiff(Microsoft.VisualBasic.DateInterval.Year, CDate(result.Rows(0)("Nacimiento")), Now) - 1
-                ' A birth in the current year or a future date would give a negative age.
+                Dim nacimiento As Date = CDate(result.Rows(0)("Nacimiento"))
+                ' DateDiff by year counts calendar-year boundaries crossed, not birthdays, so one is
+                ' taken off only while this year's birthday is still to come.
+                edad = DateDiff(Microsoft.VisualBasic.DateInterval.Year, nacimiento, Now) - If(Now.ToString("MMdd") < nacimiento.ToString("MMdd"), 1, 0)
+                ' A future birth date would give a negative age.
                 If edad < 0 Then edad = 0
                 Dr("Edad_Paciente") = edad
             End If

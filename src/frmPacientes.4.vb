@@ -313,6 +313,9 @@ Partial Public Class frmPacientes
         End If
 
         aplicarIdioma()
+        ' Mono's ListView reports no selection until it has a handle, which a tab never shown
+        ' does not create: the histories list gets its handle now.
+        lstDatos.Handle.ToInt64()
 
         Try
             Me.Cursor = Cursors.WaitCursor

@@ -74,11 +74,12 @@ Partial Public Class frmPacientes
     Friend WithEvents InstalarCystalReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
-    ''' At class level Dim makes these Private, so only this class can reach them. stringReturn
-    ''' starts as Nothing and idPaciente as 0 until something assigns them.
+    ''' At class level Dim makes stringReturn Private; idPaciente, the patient on screen, is Friend
+    ''' so a reading's print preview can read it. stringReturn starts as Nothing and idPaciente as 0
+    ''' until something assigns them.
     ''' </summary>
     Dim stringReturn As String
-    Dim idPaciente As Integer
+    Friend idPaciente As Integer
     ''' <summary>
     ''' Public fields that any code in or outside the assembly can change, with no check on the
     ''' value. numLecturaSeleccionada starts at 0, which matches none of the slot numbers 1 to 6.

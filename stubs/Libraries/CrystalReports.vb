@@ -112,6 +112,14 @@ Namespace CrystalDecisions.Windows.Forms
                 Dim reporte = TryCast(value, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 If reporte Is Nothing Then Return
                 grilla.DataSource = reporte.DataSource
+                ' A byte-array column holds a picture, shown in a picture column where none was made.
+                For Each columna As DataColumn In CType(grilla.DataSource, DataTable).Columns
+                    Dim nombre = columna.ColumnName
+                    If columna.DataType Is GetType(Byte()) AndAlso Not grilla.Columns.Contains(nombre) Then
+                        grilla.Columns.Add(New DataGridViewImageColumn With {.Name = nombre, .HeaderText = nombre, .DataPropertyName = nombre, .Width = 300, .ImageLayout = DataGridViewImageCellLayout.Zoom})
+                        grilla.RowTemplate.Height = 300
+                    End If
+                Next
                 lblParametros.Text = String.Join(Environment.NewLine,
                     reporte.DataDefinition.ParameterFields.ConvertAll(Function(p) p.Name & ": " & Convert.ToString(p.CurrentValue)))
             End Set

@@ -1,14 +1,4 @@
 Public Class HistoriasTests
-    ''' <summary>
-    ''' The main window opened on a new database, showing the histories page: under Mono the list
-    ''' reports no selection until its page has been shown.
-    ''' </summary>
-    Private Function Ventana() As frmPacientes
-        Dim f = VentanaNueva()
-        f.tabPacientes.SelectedTab = f.tabHistoriaClinica
-        Return f
-    End Function
-
     ''' <summary>Registers patient Ana through the patient page.</summary>
     Private Sub Registrar(f As frmPacientes)
         f.txtNombre.Text = "Ana"
@@ -43,7 +33,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Dos_pares_guardados_en_una_historia_se_ven_al_volver_a_elegirla()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             difS1Obtenido = 0.5
             Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
@@ -70,8 +60,29 @@ Public Class HistoriasTests
     End Sub
 
     <Fact>
+    Public Sub La_vista_previa_de_una_lectura_nombra_al_paciente_en_pantalla_con_su_edad()
+        Using f = VentanaNueva()
+            ' No patient opened through Archivo, Abrir.
+            idPacienteSeleccionado = 0
+            f.dtFechaNacimiento.Value = Today.AddYears(-46).AddDays(-1)
+            Registrar(f)
+            Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
+            Guardar(f, f.cmdGuardarLecturas)
+            Pulsar(f.picPre1)
+            Dim lectura = Application.OpenForms.OfType(Of frmLecturaSeleccionada)().Single()
+            lectura.toolPrint.PerformClick()
+            Dim reporte = Application.OpenForms.OfType(Of frmReportes)().Single()
+            Dim fila = reporte.CrystalReportViewer1.Controls.OfType(Of DataGridView)().Single().Rows(0)
+            Assert.Equal("Ana", fila.Cells("Nombre_Paciente").Value)
+            Assert.Equal(46, fila.Cells("Edad_Paciente").Value)
+            reporte.Close()
+            lectura.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub El_tratamiento_se_registra_se_muestra_y_se_modifica()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             ' Saving with no readings opens today's history.
             Guardar(f, f.cmdGuardarLecturas)
@@ -92,7 +103,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Eliminar_la_historia_borra_sus_lecturas_y_su_tratamiento()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
             Guardar(f, f.cmdGuardarLecturas)
@@ -106,7 +117,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Cada_negativa_se_muestra_una_vez()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Dim vistos As New List(Of String)
             For Each boton In {f.cmdGuardarLecturas, f.cmdGuardarTatamiento, f.cmdEscaneoTotal, f.cmdEliminarHC}
                 vistos.AddRange(Responder(Sub() Pulsar(boton), DialogResult.OK))
@@ -141,7 +152,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Las_capturas_de_afecciones_dibujan_la_lectura_de_su_casilla()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             Escanear(f, f.mnuEscaneoCervical, 2, "pre")
             Escanear(f, f.mnuEscaneoTotal, 6, "post")
@@ -158,7 +169,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Ver_grafico_de_lineas_vuelve_a_dibujar_las_lecturas()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             S1_I_Obtenido = 30
             Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
@@ -175,7 +186,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub La_X_de_un_par_lo_quita_y_el_escaneo_siguiente_lo_vuelve_a_abrir()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             f.tabPacientes.SelectedTab = f.tabEscaneos
             Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
@@ -195,7 +206,7 @@ Public Class HistoriasTests
 
     <Fact>
     Public Sub Los_botones_nuevo_paciente_y_neurocalometro_hacen_lo_de_su_menu()
-        Using f = Ventana()
+        Using f = VentanaNueva()
             Registrar(f)
             Pulsar(f.cmdLimpiarCampos)
             Assert.Equal("", f.lblPacienteSeleccionado.Text)
