@@ -47,7 +47,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Inherits Component
         Public ReadOnly Property ReportDefinition As New ReportDefinition
         Public ReadOnly Property DataDefinition As New DataDefinition
-        Public Property DataSource As DataTable
+        Friend Property DataSource As DataTable
 
         Public Sub SetDataSource(ByVal table As DataTable)
             DataSource = table
