@@ -31,10 +31,10 @@ Public Module Entorno
         Return f
     End Function
 
-    ''' <summary>Runs accion and, once it shows a form of type T, hands that form to enDialogo.</summary>
+    ''' <summary>Runs accion and, once it shows a dialog of type T, hands that dialog to enDialogo.</summary>
     Public Sub EnDialogo(Of T As Form)(ByVal accion As Action, ByVal enDialogo As Action(Of T))
         ConReloj(accion, Sub(reloj, e)
-                             Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                             Dim d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
                              If d Is Nothing Then Return
                              CType(reloj, Windows.Forms.Timer).Stop()
                              enDialogo(d)
@@ -74,11 +74,11 @@ Public Module Entorno
         Return vistos
     End Function
 
-    ''' <summary>Counts the rows of tabla in the open database that meet donde (a WHERE clause, or nothing).</summary>
-    Public Function Contar(ByVal tabla As String, Optional ByVal donde As String = "") As Integer
+    ''' <summary>Counts the rows of tabla in the open database.</summary>
+    Public Function Contar(ByVal tabla As String) As Integer
         Using conexion As New SQLiteConnection(stringConexionSQL)
             conexion.Open()
-            Return CInt(New SQLiteCommand("SELECT Count(*) FROM " & tabla & " " & donde, conexion).ExecuteScalar())
+            Return CInt(New SQLiteCommand("SELECT Count(*) FROM " & tabla, conexion).ExecuteScalar())
         End Using
     End Function
 End Module

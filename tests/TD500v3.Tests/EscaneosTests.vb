@@ -1,5 +1,3 @@
-Imports TD500v3.My.Resources
-
 ''' <summary>Scans from the main window, read from the scanner stand-in on the saved port.</summary>
 Public Class EscaneosTests
     ''' <summary>The main window with patient Ana, on its scans page, the scanner sending pasos.</summary>

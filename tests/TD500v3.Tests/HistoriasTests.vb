@@ -127,7 +127,10 @@ Public Class HistoriasTests
             ' A history as main() leaves one older than a day: closed.
             Using conexion As New SQLiteConnection(stringConexionSQL)
                 conexion.Open()
-                Dim comando As New SQLiteCommand("INSERT INTO Historias_Clinicas (ID_Paciente, Fecha, Bloqueado) VALUES (1, '2020-01-01 10:00:00', 1)", conexion)
+                Dim comando As New SQLiteCommand("INSERT INTO Historias_Clinicas (ID_Paciente, Fecha, Bloqueado) VALUES (@paciente, @fecha, @bloqueado)", conexion)
+                comando.Parameters.AddWithValue("@paciente", 1)
+                comando.Parameters.AddWithValue("@fecha", "2020-01-01 10:00:00")
+                comando.Parameters.AddWithValue("@bloqueado", 1)
                 comando.ExecuteNonQuery()
             End Using
             idPacienteSeleccionado = 1
@@ -154,15 +157,19 @@ Public Class HistoriasTests
     Public Sub Las_capturas_de_afecciones_dibujan_la_lectura_de_su_casilla()
         Using f = VentanaNueva()
             Registrar(f)
-            Escanear(f, f.mnuEscaneoCervical, 2, "pre")
-            Escanear(f, f.mnuEscaneoTotal, 6, "post")
+            difS1Obtenido = 0.5
+            Escanear(f, f.mnuEscaneoLumbar, 2, "pre")
+            difS1Obtenido = 0
+            Escanear(f, f.mnuEscaneoLumbar, 6, "post")
             Guardar(f, f.cmdGuardarLecturas)
+            ' What the chart of slot i's readings draws.
+            Dim dibujo = Function(i As Integer) imageToBytes(dibujarafeccionesLumbar_1(f.S1(i), f.L5(i), f.L4(i), f.L3(i), f.L2(i), f.L1(i)))
+            Assert.NotEqual(dibujo(2), dibujo(11))
             Pulsar(f.PicPre2_a)
-            Assert.NotNull(f.Pic_Organos.Image)
+            Assert.Equal(dibujo(2), imageToBytes(f.Pic_Organos.Image))
             Assert.Equal(Color.Black, f.Pic_Nervioso.BackColor)
-            f.Pic_Organos.Image = Nothing
             Pulsar(f.PicPost6_a)
-            Assert.NotNull(f.Pic_Organos.Image)
+            Assert.Equal(dibujo(11), imageToBytes(f.Pic_Organos.Image))
             Assert.NotNull(f.Pic_Nervioso.Image)
         End Using
     End Sub

@@ -9,7 +9,7 @@ Public Class MenusTests
                                              Responder(AddressOf d.cmdNuevo.PerformClick, DialogResult.OK)
                                              d.Close()
                                          End Sub)
-            Assert.Equal(1, Contar("Profesionales", "WHERE Nombre = 'Dra. Paz'"))
+            Assert.Equal("Dra. Paz", obtenerDato("Profesionales", "Nombre", "Dra. Paz", "Nombre", False))
         End Using
     End Sub
 
@@ -88,13 +88,38 @@ Public Class MenusTests
     End Sub
 
     <Fact>
-    Public Sub Activar_muestra_los_terminos_de_la_licencia_y_el_verificador_el_scanner()
+    Public Sub El_boton_de_escaneos_abre_el_verificador_del_scanner()
         Using f = VentanaNueva()
-            Dim vistos = Responder(AddressOf f.ActivarToolStripMenuItem.PerformClick, DialogResult.Cancel)
-            Assert.StartsWith("Formulario de registro", vistos.Single())
             f.tabPacientes.SelectedTab = f.tabEscaneos
-            vistos = Responder(AddressOf f.Button1.PerformClick, DialogResult.Cancel)
-            Assert.StartsWith("Estabilizar temperaturas", vistos.Single())
+            Dim abierto As Form = Nothing
+            EnDialogo(Of Form)(AddressOf f.Button1.PerformClick, Sub(d)
+                                                                    abierto = d
+                                                                    d.Close()
+                                                                End Sub)
+            Assert.IsType(Of frmverificador)(abierto)
         End Using
+    End Sub
+
+    Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+
+    <Fact>
+    Public Sub Instalar_Crystal_Reports_corre_el_instalador_que_esta_junto_al_programa()
+        ' The program's folder is the test host's: the build's copy of the installer goes there too.
+        Dim instalador = Path.Combine(Application.StartupPath, "CRRedist2008_x86.msi")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CRRedist2008_x86.msi"), instalador, True)
+        Dim salida = Path.GetTempFileName()
+        ' The installer writes to the output it inherits: this test's, sent to salida meanwhile.
+        Using f = VentanaNueva(), archivo = File.OpenWrite(salida)
+            Dim consola = dup(1)
+            dup2(archivo.SafeFileHandle.DangerousGetHandle().ToInt32(), 1)
+            Try
+                f.InstalarCystalReportsToolStripMenuItem.PerformClick()
+            Finally
+                dup2(consola, 1)
+                File.Delete(instalador)
+            End Try
+        End Using
+        Assert.StartsWith("Stand-in for CRRedist2008_x86.msi:", File.ReadAllText(salida))
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports TD500v3.My.Resources
-
 ''' <summary>The scanner stand-in (stubs/Scanner) on /dev/ttyUSB7, while it lives.</summary>
 Public Class Escaner
     Implements IDisposable
