@@ -22,6 +22,14 @@ Public Class MenusTests
                                            End Sub)
     End Sub
 
+    ''' <summary>Herramientas > BackUp or Restaurar: the copy's folder is carpeta.</summary>
+    Private Sub Copiar(ByVal menu As ToolStripMenuItem, ByVal carpeta As String)
+        EnDialogo(Of Form)(AddressOf menu.PerformClick, Sub(d)
+                                                           d.Controls.Find("txtRuta", True).Single().Text = carpeta
+                                                           CType(d.Controls.Find("cmdImportar", True).Single(), Button).PerformClick()
+                                                       End Sub)
+    End Sub
+
     <Fact>
     Public Sub Backup_y_restauracion_copian_la_base_conectada_y_la_ventana_queda_vacia()
         Dim carpeta = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
@@ -32,19 +40,11 @@ Public Class MenusTests
                 f.txtDni.Text = "30111222"
                 f.txtDireccion.Text = "Mitre 100"
                 Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
-                EnDialogo(Of frmbkBaseDatos)(AddressOf f.BackUpBaseDeDatosToolStripMenuItem.PerformClick,
-                                             Sub(d)
-                                                 d.txtRuta.Text = carpeta
-                                                 d.cmdImportar.PerformClick()
-                                             End Sub)
+                Copiar(f.BackUpBaseDeDatosToolStripMenuItem, carpeta)
 
                 f.txtDireccion.Text = "Sarmiento 5"
                 Responder(AddressOf f.cmdModificar.PerformClick, DialogResult.Yes, DialogResult.OK)
-                EnDialogo(Of frmRestBaseDatos)(AddressOf f.RestaurarBaseDeDatosToolStripMenuItem.PerformClick,
-                                               Sub(d)
-                                                   d.txtRuta.Text = carpeta
-                                                   d.cmdImportar.PerformClick()
-                                               End Sub)
+                Copiar(f.RestaurarBaseDeDatosToolStripMenuItem, carpeta)
                 Assert.Equal(Path.Combine(carpeta, "conectada.sqlite"), RutaBase)
                 Assert.Equal("Mitre 100", obtenerDato("Pacientes", "Direccion", "30111222", "Dni", False))
                 Assert.Equal("", f.txtNombre.Text)
