@@ -14,7 +14,7 @@ Public Class frmRestBaseDatos
     End Sub
 
     Private Sub cmdImportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportar.Click
-        Dim db As String = GetSetting(Application.ProductName, "Config", "Path", My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite")
+        Dim db As String = rutaBaseDatos()
         ' A blank path closes the form without touching the local database.
         If Trim(txtRuta.Text) <> "" Then
             ' CopyFile here does not overwrite, so the current database is removed first.

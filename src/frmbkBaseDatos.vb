@@ -13,7 +13,7 @@ Public Class frmbkBaseDatos
     End Sub
 
     Private Sub cmdImportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportar.Click
-        Dim db As String = GetSetting(Application.ProductName, "Config", "Path", My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite")
+        Dim db As String = rutaBaseDatos()
         ' Nothing is copied unless a folder is chosen and the local database exists; the form
         ' closes either way.
         If Trim(txtRuta.Text) <> "" AndAlso IO.File.Exists(db) Then

@@ -413,6 +413,11 @@ Partial Module modFunctions
         proceso.WaitForExit()
     End Sub
 
+    ''' <summary>The database main() opens: the one chosen with frmConexionBaseDatos, or else the bundled one.</summary>
+    Public Function rutaBaseDatos() As String
+        Return GetSetting(Application.ProductName, "Config", "Path", My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite")
+    End Function
+
     Public Function main() As Boolean
         Try
             ' Set first so every resource string below, including the first-run dialog title, is
@@ -467,8 +472,7 @@ Partial Module modFunctions
                 End Try
             End If
 
-            ' The database chosen with frmConexionBaseDatos, or else the bundled one.
-            rutaBD = GetSetting(Application.ProductName, "Config", "Path", My.Computer.FileSystem.SpecialDirectories.AllUsersApplicationData & "\database.sqlite")
+            rutaBD = rutaBaseDatos()
 
             If Trim(rutaBD) <> "" Then
                 If Not File.Exists(rutaBD) Then
