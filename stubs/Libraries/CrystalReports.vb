@@ -96,6 +96,13 @@ Namespace CrystalDecisions.Windows.Forms
         Public Sub New()
             Controls.Add(grilla)
             Controls.Add(lblParametros)
+            ' An empty picture cell shows no picture: a blank one, where Mono would draw its missing-picture mark.
+            AddHandler grilla.CellFormatting, Sub(s, e)
+                                                  If e.DesiredType Is GetType(Image) AndAlso IsDBNull(e.Value) Then
+                                                      e.Value = New Bitmap(1, 1)
+                                                      e.FormattingApplied = True
+                                                  End If
+                                              End Sub
         End Sub
 
         Public Property ActiveViewIndex As Integer

@@ -72,7 +72,10 @@ Public Class HistoriasTests
             Dim lectura = Application.OpenForms.OfType(Of frmLecturaSeleccionada)().Single()
             lectura.toolPrint.PerformClick()
             Dim reporte = Application.OpenForms.OfType(Of frmReportes)().Single()
-            Dim fila = reporte.CrystalReportViewer1.Controls.OfType(Of DataGridView)().Single().Rows(0)
+            Dim grilla = reporte.CrystalReportViewer1.Controls.OfType(Of DataGridView)().Single()
+            ' Drawn as the window shows it: the pre's picture and no post.
+            grilla.DrawToBitmap(New Bitmap(grilla.Width, grilla.Height), grilla.ClientRectangle)
+            Dim fila = grilla.Rows(0)
             Assert.Equal("Ana", fila.Cells("Nombre_Paciente").Value)
             Assert.Equal(46, fila.Cells("Edad_Paciente").Value)
             reporte.Close()
