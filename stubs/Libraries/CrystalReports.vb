@@ -92,14 +92,16 @@ Namespace CrystalDecisions.Windows.Forms
         Private ReadOnly lblParametros As New Label With {.Dock = DockStyle.Top, .AutoSize = True}
         Private ReadOnly grilla As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
         Private fuente As Object
+        ''' <summary>What an empty picture cell shows: a blank picture, where Mono would draw its missing-picture mark.</summary>
+        Private Shared ReadOnly sinImagen As New Bitmap(1, 1)
 
         Public Sub New()
             Controls.Add(grilla)
             Controls.Add(lblParametros)
-            ' An empty picture cell shows no picture: a blank one, where Mono would draw its missing-picture mark.
+            ' An empty picture cell shows no picture.
             AddHandler grilla.CellFormatting, Sub(s, e)
                                                   If e.DesiredType Is GetType(Image) AndAlso IsDBNull(e.Value) Then
-                                                      e.Value = New Bitmap(1, 1)
+                                                      e.Value = sinImagen
                                                       e.FormattingApplied = True
                                                   End If
                                               End Sub
