@@ -22,12 +22,13 @@ Public Class frmImportarBaseDatos
     ''' Importar button is enabled only when all three counts succeed.
     ''' </summary>
     Private Sub abrirBaseAccess(ByVal rutaArchivo As String)
+        Dim connection As OleDbConnection = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
 
             Dim constring As String = String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0};Jet OLEDB:Database Password=YOUR_DB_PASSWORD;", rutaArchivo)
 
-            Dim connection As New OleDbConnection(constring)
+            connection = New OleDbConnection(constring)
             Dim cmd As New OleDbCommand("SELECT COUNT(*) FROM Pacientes", connection)
 
             connection.Open()
@@ -52,6 +53,8 @@ Public Class frmImportarBaseDatos
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            If connection IsNot Nothing Then connection.Close()
         End Try
 
     End Sub
@@ -83,6 +86,8 @@ Public Class frmImportarBaseDatos
         ' yet.
         If MsgBox(My.Resources.Recurso.Confirma_importar_base_de_datos, MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, Application.ProductName) = MsgBoxResult.No Then Exit Sub
 
+        ' Made before the Try, so every path below closes it in the Finally.
+        Dim connSQLite As New SQLiteConnection(stringConexionSQL)
         Try
 
             My.Application.DoEvents()
@@ -100,7 +105,6 @@ Public Class frmImportarBaseDatos
             ' a 32-bit process.
             Dim constringAccess As String = String.Format("Provider=Microsoft.Jet.OLEDB.4.0;Data Source={0};Jet OLEDB:Database Password=YOUR_DB_PASSWORD;", txtRuta.Text)
 
-            Dim connSQLite As New SQLiteConnection(stringConexionSQL)
             Dim connAccess As New OleDbConnection(constringAccess)
 
             Dim adapterAccess As New OleDbDataAdapter("SELECT * FROM Profesional", connAccess)
@@ -183,7 +187,7 @@ Public Class frmImportarBaseDatos
                 row.Item("Provincia") = ""
                 row.Item("Telefono") = dtProfesionales.Rows(iNd).Item("Telefono")
                 ' Mail addresses are lowercased on import.
-                row.Item("Mail") = LCase(dtProfesionales.Rows(iNd).Item("Mail"))
+                row.Item("Mail") = LCase(dtProfesionales.Rows(iNd).Item("Mail").ToString())
                 row.Item("Observaciones") = dtProfesionales.Rows(iNd).Item("Comentarios")
 
                 tbPacientes.Rows.Add(row)
@@ -253,7 +257,7 @@ Public Class frmImportarBaseDatos
                         rowTratamiento.Item("ID_Profesional") = IDProfesional
                         ' Imported treatments all get type 0.
                         rowTratamiento.Item("ID_Tipo") = 0
-                        rowTratamiento.Item("Fecha") = Convert.ToDateTime(dtHC.Rows(iHC).Item("Fecha") & " 00:00:00").ToString("yyyy-MM-dd HH:mm:ss")
+                        rowTratamiento.Item("Fecha") = rowHC.Item("Fecha")
                         rowTratamiento.Item("OCC") = dtHC.Rows(iHC).Item("OCC")
                         rowTratamiento.Item("S") = dtHC.Rows(iHC).Item("S")
                         rowTratamiento.Item("I_I") = dtHC.Rows(iHC).Item("I_I")
@@ -850,6 +854,8 @@ Public Class frmImportarBaseDatos
             cmdImportar.Enabled = True
             Me.Cursor = Cursors.Default
             MsgBox("Error: " & ex.Message, MsgBoxStyle.Exclamation, Application.ProductName)
+        Finally
+            connSQLite.Close()
         End Try
 
     End Sub
