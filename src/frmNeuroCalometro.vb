@@ -59,9 +59,9 @@ Public Class frmNeuroCalometro
                 Dim port As String
                 For Each port In My.Computer.Ports.SerialPortNames
 
-                    ' Checked at the start of the next pass so the 200 ms sleep after Open gives
-                    ' DataReceived time to set Encontrado. Exit Sub leaves that port open and
-                    ' skips the "not connected" reset below.
+                    ' Checked at the start of the next pass, and after the loop for the last port,
+                    ' so the 200 ms sleep after Open gives DataReceived time to set Encontrado.
+                    ' Exit Sub leaves that port open and skips the "not connected" reset below.
                     If Encontrado Then Exit Sub
 
                     ' Mid with start = length returns only the last character. One trailing
@@ -82,6 +82,8 @@ Public Class frmNeuroCalometro
                     End If
 
                 Next port
+
+                If Encontrado Then Exit Sub
 
                 lblTempIzq.Text = 0
                 lblTempDer.Text = 0
@@ -120,127 +122,132 @@ Public Class frmNeuroCalometro
 
     Private Sub portCom_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles portCom.DataReceived
 
-        ' ReadLine blocks until a newline arrives and runs on the serial port's thread, which is
-        ' why cross-thread checks are turned off at load. A valid frame has at least 8
-        ' comma-separated fields, with the marker "00496" in field 7.
-        Dim datos() As String = Split(portCom.ReadLine, ",")
+        Try
+            ' ReadLine blocks until a newline arrives and runs on the serial port's thread, which is
+            ' why cross-thread checks are turned off at load. A valid frame has at least 8
+            ' comma-separated fields, with the marker "00496" in field 7.
+            Dim datos() As String = Split(portCom.ReadLine, ",")
 
-        'Cabecera de los datos que nos manda
-        If datos.Length > 7 AndAlso datos(7) = "00496" Then
+            'Cabecera de los datos que nos manda
+            If datos.Length > 7 AndAlso datos(7) = "00496" Then
 
-            If (Encontrado = False) Then
-                Encontrado = True
+                If (Encontrado = False) Then
+                    Encontrado = True
 
-                toolState.Image = My.Resources.OK
-                toolState.Text = "Dispositivo conectado en " & puertoSeleccionado
+                    toolState.Image = My.Resources.OK
+                    toolState.Text = "Dispositivo conectado en " & puertoSeleccionado
 
-                toolTipMensajes.ToolTipIcon = ToolTipIcon.Info
-                toolTipMensajes.SetToolTip(StatusStrip, "Dispositivo conectado en " & puertoSeleccionado)
+                    toolTipMensajes.ToolTipIcon = ToolTipIcon.Info
+                    toolTipMensajes.SetToolTip(StatusStrip, "Dispositivo conectado en " & puertoSeleccionado)
 
-                ' Scanning stops once the device answers.
-                timerControl.Enabled = False
+                    ' Scanning stops once the device answers.
+                    timerControl.Enabled = False
 
-            End If
-
-            'Conversión del valor de los datos que manda
-            Dim TempL As Double = Convert.ToDouble(datos(3))
-            Dim TempR As Double = Convert.ToDouble(datos(4))
-
-            ' Raw count to degrees. For example, 15500 * 0.02 - 273.16 = 36.84.
-            TempL = TempL * 0.02 - 273.16
-            TempR = TempR * 0.02 - 273.16
-
-            'CALCULO DE LA MEDIA
-            TempL = obtenerBufferTemp(True, TempL)
-            TempR = obtenerBufferTemp(False, TempR)
-
-            TempL = Math.Round(TempL, 4)
-            TempR = Math.Round(TempR, 4)
-
-            'Calculo del delta (offset)
-            If Delta < 0 Then
-                ' Both branches amount to TempL - Delta and TempR + Delta. With Delta = 0.1, left
-                ' drops 0.1, right rises 0.1, and the difference shifts by -0.2.
-                TempL = TempL + Math.Abs(Delta)
-                TempR = TempR - Math.Abs(Delta)
-            End If
-
-            If Delta > 0 Then
-                TempL = TempL - Math.Abs(Delta)
-                TempR = TempR + Math.Abs(Delta)
-            End If
-
-            'Actualizamos los campos de las labels
-            lblTempIzq.Text = FormatNumber(TempL, 1)
-            lblTempDer.Text = FormatNumber(TempR, 1)
-
-            ' The difference uses 2 decimals while the labels show 1, so the alarm can trip on a
-            ' difference the labels do not show.
-            Dim diferencia As Double = Math.Round(TempL, 2) - Math.Round(TempR, 2)
-
-            ' Any nonzero value in field 2 enables the alarm.
-            If Convert.ToInt32(datos(2)) Then 'Activado isplay
-                Dim rango As Double
-
-                ' Settings 0..6 map to thresholds 0.4..1.0. Any other value leaves rango at 0, so
-                ' any nonzero difference sounds.
-                If acusticSound = 0 Then
-                    rango = 0.4
-                ElseIf acusticSound = 1 Then
-                    rango = 0.5
-                ElseIf acusticSound = 2 Then
-                    rango = 0.6
-                ElseIf acusticSound = 3 Then
-                    rango = 0.7
-                ElseIf acusticSound = 4 Then
-                    rango = 0.8
-                ElseIf acusticSound = 5 Then
-                    rango = 0.9
-                ElseIf acusticSound = 6 Then
-                    rango = 1
                 End If
 
-                If (diferencia > rango) Then
-                    playSound()
-                ElseIf (diferencia < (rango * -1)) Then
-                    playSound()
+                'Conversión del valor de los datos que manda
+                Dim TempL As Double = Convert.ToDouble(datos(3))
+                Dim TempR As Double = Convert.ToDouble(datos(4))
+
+                ' Raw count to degrees. For example, 15500 * 0.02 - 273.16 = 36.84.
+                TempL = TempL * 0.02 - 273.16
+                TempR = TempR * 0.02 - 273.16
+
+                'CALCULO DE LA MEDIA
+                TempL = obtenerBufferTemp(True, TempL)
+                TempR = obtenerBufferTemp(False, TempR)
+
+                TempL = Math.Round(TempL, 4)
+                TempR = Math.Round(TempR, 4)
+
+                'Calculo del delta (offset)
+                If Delta < 0 Then
+                    ' Both branches amount to TempL - Delta and TempR + Delta. With Delta = 0.1, left
+                    ' drops 0.1, right rises 0.1, and the difference shifts by -0.2.
+                    TempL = TempL + Math.Abs(Delta)
+                    TempR = TempR - Math.Abs(Delta)
+                End If
+
+                If Delta > 0 Then
+                    TempL = TempL - Math.Abs(Delta)
+                    TempR = TempR + Math.Abs(Delta)
+                End If
+
+                'Actualizamos los campos de las labels
+                lblTempIzq.Text = FormatNumber(TempL, 1)
+                lblTempDer.Text = FormatNumber(TempR, 1)
+
+                ' The difference uses 2 decimals while the labels show 1, so the alarm can trip on a
+                ' difference the labels do not show.
+                Dim diferencia As Double = Math.Round(TempL, 2) - Math.Round(TempR, 2)
+
+                ' Any nonzero value in field 2 enables the alarm.
+                If Convert.ToInt32(datos(2)) Then 'Activado isplay
+                    Dim rango As Double
+
+                    ' Settings 0..6 map to thresholds 0.4..1.0. Any other value leaves rango at 0, so
+                    ' any nonzero difference sounds.
+                    If acusticSound = 0 Then
+                        rango = 0.4
+                    ElseIf acusticSound = 1 Then
+                        rango = 0.5
+                    ElseIf acusticSound = 2 Then
+                        rango = 0.6
+                    ElseIf acusticSound = 3 Then
+                        rango = 0.7
+                    ElseIf acusticSound = 4 Then
+                        rango = 0.8
+                    ElseIf acusticSound = 5 Then
+                        rango = 0.9
+                    ElseIf acusticSound = 6 Then
+                        rango = 1
+                    End If
+
+                    If (diferencia > rango) Then
+                        playSound()
+                    ElseIf (diferencia < (rango * -1)) Then
+                        playSound()
+                    Else
+                        stopSound()
+                    End If
                 Else
                     stopSound()
                 End If
+
+                'Movimiento del triangulo guía en la pantalla
+                diferencia = diferencia * 222
+                ' 295 is the marker's Left when its 50 px width is centred on the line at X 320. For
+                ' example, a difference of 0.5 gives 295 + 111 = 406. The result is clamped to 0..590.
+                diferencia = 295 + diferencia
+
+                If diferencia > 295 * 2 Then
+                    diferencia = 295 * 2
+                ElseIf diferencia < 0 Then
+                    diferencia = 0
+                End If
+
+                picSensor.Left = Convert.ToInt32(diferencia)
+
             Else
-                stopSound()
+
+                'Actualizamos los campos de las labels
+                lblTempIzq.Text = 0
+                lblTempDer.Text = 0
+
+                picSensor.Left = 295
+                Encontrado = False
+
+                toolState.Image = My.Resources.Warning
+                toolState.Text = "Dispositivo no compatible"
+
+                toolTipMensajes.ToolTipIcon = ToolTipIcon.Error
+                toolTipMensajes.SetToolTip(StatusStrip, "Dispositivo no compatible")
+
             End If
-
-            'Movimiento del triangulo guía en la pantalla
-            diferencia = diferencia * 222
-            ' 295 is the marker's Left when its 50 px width is centred on the line at X 320. For
-            ' example, a difference of 0.5 gives 295 + 111 = 406. The result is clamped to 0..590.
-            diferencia = 295 + diferencia
-
-            If diferencia > 295 * 2 Then
-                diferencia = 295 * 2
-            ElseIf diferencia < 0 Then
-                diferencia = 0
-            End If
-
-            picSensor.Left = Convert.ToInt32(diferencia)
-
-        Else
-
-            'Actualizamos los campos de las labels
-            lblTempIzq.Text = 0
-            lblTempDer.Text = 0
-
-            picSensor.Left = 295
-            Encontrado = False
-
-            toolState.Image = My.Resources.Warning
-            toolState.Text = "Dispositivo no compatible"
-
-            toolTipMensajes.ToolTipIcon = ToolTipIcon.Error
-            toolTipMensajes.SetToolTip(StatusStrip, "Dispositivo no compatible")
-
-        End If
+        Catch ex As Exception
+            ' A line cut short when the port search closes the port, or a field that is not a
+            ' number, is dropped here, on the port's own thread, and the next line is read.
+        End Try
 
     End Sub
 
