@@ -74,15 +74,22 @@ Public Class frmPuertoCOM
     End Sub
     Private Sub portCOM_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles portCOM.DataReceived
         Me.Cursor = Cursors.Default
-        stringReturn = portCOM.ReadLine
+        Try
+            stringReturn = portCOM.ReadLine
+        Catch ex As Exception
+            ' The timeout tick closed the port under a line still waiting for its end, and has
+            ' already told the user.
+            Exit Sub
+        End Try
         ' Closing right after the first line means each check handles one reply only.
         portCOM.Close()
         Me.timerControl.Enabled = False
         controlarString()
     End Sub
     Private Sub controlarString()
-        ' The reply's eighth comma-separated field (index 7) decides which message is shown.
-        Dim resultado As String = Split(stringReturn, ",")(7)
+        ' The reply's eighth comma-separated field (index 7) decides which message is shown; a
+        ' shorter reply has none, and is not this device.
+        Dim resultado As String = Split(stringReturn, ",").ElementAtOrDefault(7)
         If resultado = "00496" Then
             MsgBox(My.Resources.Recurso.Dispositivo_conectado_en & " " & portCOM.PortName, MsgBoxStyle.Information)
         Else
@@ -99,7 +106,8 @@ Public Class frmPuertoCOM
             End If
         End If
         Try
-            SaveSetting(Application.ProductName, "Config", "PortCOM", Me.cboPuertos.SelectedItem)
+            ' With automatic detection no port need be chosen; none is saved as "".
+            SaveSetting(Application.ProductName, "Config", "PortCOM", If(Me.cboPuertos.SelectedItem, ""))
             ' True is stored as 1, and the load treats any non-zero value as automatic.
             SaveSetting(Application.ProductName, "Config", "AutoPort", Convert.ToInt32(Me.chkAutomatico.Checked))
             MsgBox(My.Resources.Recurso.Configuracion_establecida, MsgBoxStyle.Information)
