@@ -17,10 +17,13 @@ Public Class frmRestBaseDatos
         Dim db As String = rutaBaseDatos()
         ' A blank path closes the form without touching the local database.
         If Trim(txtRuta.Text) <> "" Then
-            ' CopyFile here does not overwrite, so the current database is removed first.
-            If IO.File.Exists(db) Then IO.File.Delete(db)
-            ' The chosen folder must hold a file named database.sqlite.
-            My.Computer.FileSystem.CopyFile(txtRuta.Text + "\database.sqlite", db)
+            ' The chosen folder must hold a file named database.sqlite. The copy overwrites the
+            ' current database, so one that fails leaves it as it was.
+            Try
+                My.Computer.FileSystem.CopyFile(txtRuta.Text + "\database.sqlite", db, True)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            End Try
         End If
         Me.Close()
 

@@ -17,8 +17,8 @@ Public Class frmbkBaseDatos
         ' Nothing is copied unless a folder is chosen and the local database exists; the form
         ' closes either way.
         If Trim(txtRuta.Text) <> "" AndAlso IO.File.Exists(db) Then
-            ' Without overwrite, this throws if the folder already holds a database.sqlite.
-            My.Computer.FileSystem.CopyFile(db, txtRuta.Text + "\database.sqlite")
+            ' A database.sqlite already in the folder, an earlier backup, is replaced.
+            My.Computer.FileSystem.CopyFile(db, txtRuta.Text + "\database.sqlite", True)
         End If
         Me.Close()
     End Sub
