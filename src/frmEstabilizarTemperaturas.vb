@@ -75,6 +75,9 @@ Partial Public Class frmEstabilizarTemperaturas
                         Threading.Thread.Sleep(200)             'espero 200ms (parece ser el tiempo de procesamiento del plc
                     End If
                 Next
+                If Encontrado = True Then
+                    Exit Sub
+                End If
                 'Presentar mensaje en pantalla que no hay puerto disponible
 
                 lblTempIzq.Text = 0
@@ -284,8 +287,8 @@ no_locate:
     End Sub
 
     Private Function cargarNuevoDelta(Delta As Double) As Boolean
+        Dim conex As SQLite.SQLiteConnection = Nothing
         Try
-            Dim conex As SQLite.SQLiteConnection
             Dim commandoC As SQLite.SQLiteCommand
             conex = New SQLite.SQLiteConnection(stringConexionSQL)
             commandoC = New SQLite.SQLiteCommand("SELECT * FROM CONFIGURACIONES", conex)
@@ -305,14 +308,18 @@ no_locate:
             Return True
         Catch ex As Exception
             msgError = ex.Message
+            If conex IsNot Nothing Then conex.Close()
             Return False
         End Try
     End Function
 
     Private Sub mnuReestate_Click(sender As Object, e As EventArgs) Handles mnuReestate.Click
-        cargarNuevoDelta(0)
-        Delta = obtenerDelta()
-        MsgBox(My.Resources.Recurso.Estabilizador_restablecido, MsgBoxStyle.Information)
+        If cargarNuevoDelta(0) Then
+            Delta = obtenerDelta()
+            MsgBox(My.Resources.Recurso.Estabilizador_restablecido, MsgBoxStyle.Information)
+        Else
+            MsgBox(msgError, MsgBoxStyle.Critical)
+        End If
     End Sub
 
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click

@@ -76,6 +76,8 @@ Public Class frmverificador
                         Thread.Sleep(200)
                     End If
                 Next
+                ' A reply during the wait on the last port ends the search as connected.
+                If Encontrado Then Exit Sub
                 ' No reply came on any port; the last port stays open, so a later reply can still
                 ' mark the device connected.
                 cmdOk.Enabled = False
