@@ -43,9 +43,8 @@ Partial Module modFunctions
         If cont = 0 Then
             Return 0
         Else
-            ' Always divides by the full 20, not by cont. With only 5 readings of 36.0 stored, the
-            ' result is 180 / 20 = 9.0.
-            sumaTotal = sumaTotal / 20
+            ' Divides by the readings stored, so with only 5 readings of 36.0 the result is 36.0.
+            sumaTotal = sumaTotal / cont
             Return Math.Round(sumaTotal, 3)
         End If
 
@@ -88,7 +87,7 @@ Partial Module modFunctions
         If cont = 0 Then
             Return 0
         Else
-            sumaTotal = sumaTotal / 30
+            sumaTotal = sumaTotal / cont
             Return Math.Round(sumaTotal, 4)
         End If
 
@@ -131,7 +130,7 @@ Partial Module modFunctions
         If cont = 0 Then
             Return 0
         Else
-            sumaTotal = sumaTotal / 45
+            sumaTotal = sumaTotal / cont
             Return Math.Round(sumaTotal, 4)
         End If
 
@@ -186,11 +185,10 @@ Partial Module modFunctions
     End Function
 
     ''' <summary>
-    ''' Valor is turned into text with the current culture. Dots are removed before commas become
-    ''' dots; in the other order, the new decimal point would be removed as well.
+    ''' Valor is turned into text with a dot for its decimal point, whatever the current culture.
     ''' </summary>
     Function obtenerFloatSQL(Valor As Double) As String
-        Return Replace(Replace(Valor, ".", ""), ",", ".")
+        Return Valor.ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Function dibujarFosas(grafLineas As Boolean, fosaIZQ As Double, fosaDER As Double, soloIZQ As Boolean, fondoBlanco As Boolean) As Image
@@ -337,7 +335,7 @@ Partial Module modFunctions
             br = New SolidBrush(Color.Black)
             g.DrawString("0,4", fnt, br, 369, 6)
 
-
+            g.Dispose()
             Return img
 
         Catch ex As Exception
