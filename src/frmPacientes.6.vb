@@ -295,7 +295,7 @@ Partial Public Class frmPacientes
     End Sub
 
     ''' <summary>
-    ''' The driver forms set msgError to the installer's first message and return OK.
+    ''' The driver forms set msgError to the installer's messages and return OK.
     ''' </summary>
     Private Sub mnuInstalarDriver_Click(sender As Object, e As EventArgs) Handles mnuInstalarDriver.Click
         If MsgBox(Recurso.Confirma_instalar_los_controladores_del_dispositivo, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub

@@ -153,12 +153,10 @@ Partial Public Class frmDriverScanner32
         ' Reading e.Result rethrows any exception that escaped DoWork. Only the Else branch and
         ' the final assignment there lie outside the Try.
         args = DirectCast(e.Result, backgroundWorkerArgs)
-        ' Only the first message is kept. With several .inf files only the first file's outcome
-        ' reaches msgError, and for ERROR_NO_SUCH_DEVINST the two note lines are dropped. Every
-        ' path in DoWork adds at least one message.
+        ' Every message reaches msgError, one a line, so each .inf file's outcome and the note
+        ' lines of ERROR_NO_SUCH_DEVINST are shown. Every path in DoWork adds at least one message.
         For Each str As String In args.resultStrings
-            msgError = str
-            Exit For
+            msgError = If(msgError = "", str, msgError & vbCrLf & str)
         Next
         ' Both modes set OK, so the caller has to read msgError to learn the outcome. Setting
         ' DialogResult closes the form when it is shown modally.
@@ -226,8 +224,8 @@ Partial Public Class frmDriverScanner32
                 End If
             Catch ex As Exception
                 ' An exception thrown partway through the loop is appended after the messages
-                ' already added, so msgError still shows an earlier file's result. ToString
-                ' includes the stack trace.
+                ' already added, and msgError shows it below them. ToString includes the stack
+                ' trace.
                 args.resultStrings.Add("Driver installation failed. Exception: " & ex.ToString() & ".")
             End Try
         Else
@@ -381,10 +379,9 @@ Partial Public Class frmDriverScanner64
         Dim args As New backgroundWorkerArgs()
         args = DirectCast(e.Result, backgroundWorkerArgs)
         Dim str As String
-        ' Only the first message is kept, so later files and note lines never reach msgError.
+        ' Every message reaches msgError, one a line, so later files and note lines are shown too.
         For Each str In args.resultStrings
-            msgError = str
-            Exit For
+            msgError = If(msgError = "", str, msgError & vbCrLf & str)
         Next
         ' Both modes set OK, so the caller has to read msgError to learn the outcome.
         If args.mode = AUTO_INSTALL Then
@@ -439,7 +436,7 @@ Partial Public Class frmDriverScanner64
                 End If
             Catch ex As Exception
                 ' An exception thrown partway through the loop is appended after the messages
-                ' already added, so msgError still shows an earlier file's result.
+                ' already added, and msgError shows it below them.
                 args.resultStrings.Add("Driver installation failed. Exception: " & ex.ToString() & ".")
             End Try
         Else
