@@ -57,6 +57,7 @@ Partial Public Class frmPacientes
             End If
 
         End If
+        conn.Close()
 
         If count = 0 Then
             lvi.SubItems.Add("No")
@@ -400,23 +401,24 @@ Partial Public Class frmPacientes
             "Nombre, Dni, Direccion, Localidad, Provincia, Telefono, Mail, Sexo, Observaciones, Nacimiento) " & _
             "VALUES(@Nombre, @Dni, @Direccion, @Localidad, @Provincia, @Telefono, @Mail, @Sexo, @Observaciones, @Nacimiento)"
 
-            Dim conn As New SQLiteConnection(stringConexionSQL)
-            Dim cmd As New SQLiteCommand(sql, conn)
-            cmd.Parameters.AddWithValue("@Nombre", txtNombre.Text)
-            cmd.Parameters.AddWithValue("@Dni", txtDni.Text)
-            cmd.Parameters.AddWithValue("@Direccion", txtDireccion.Text)
-            cmd.Parameters.AddWithValue("@Localidad", txtLocalidad.Text)
-            cmd.Parameters.AddWithValue("@Provincia", txtProvincia.Text)
-            cmd.Parameters.AddWithValue("@Telefono", txtTelefono.Text)
-            cmd.Parameters.AddWithValue("@Mail", txtMail.Text)
-            cmd.Parameters.AddWithValue("@Sexo", Convert.ToString(cboSexo.SelectedItem))
-            cmd.Parameters.AddWithValue("@Observaciones", txtObservaciones.Text)
-            ' Birth dates are stored as culture-independent text, for example 1980-03-07 00:00:00,
-            ' whatever the comma/dot culture set at load.
-            cmd.Parameters.AddWithValue("@Nacimiento", dtFechaNacimiento.Value.ToString("yyyy-MM-dd HH:mm:ss"))
-            conn.Open()
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Using conn As New SQLiteConnection(stringConexionSQL)
+                Dim cmd As New SQLiteCommand(sql, conn)
+                cmd.Parameters.AddWithValue("@Nombre", txtNombre.Text)
+                cmd.Parameters.AddWithValue("@Dni", txtDni.Text)
+                cmd.Parameters.AddWithValue("@Direccion", txtDireccion.Text)
+                cmd.Parameters.AddWithValue("@Localidad", txtLocalidad.Text)
+                cmd.Parameters.AddWithValue("@Provincia", txtProvincia.Text)
+                cmd.Parameters.AddWithValue("@Telefono", txtTelefono.Text)
+                cmd.Parameters.AddWithValue("@Mail", txtMail.Text)
+                cmd.Parameters.AddWithValue("@Sexo", Convert.ToString(cboSexo.SelectedItem))
+                cmd.Parameters.AddWithValue("@Observaciones", txtObservaciones.Text)
+                ' Birth dates are stored as culture-independent text, for example 1980-03-07 00:00:00,
+                ' whatever the comma/dot culture set at load.
+                cmd.Parameters.AddWithValue("@Nacimiento", dtFechaNacimiento.Value.ToString("yyyy-MM-dd HH:mm:ss"))
+                conn.Open()
+                cmd.ExecuteNonQuery()
+                conn.Close()
+            End Using
 
             ' This takes the last ID of Pacientes after the insert. It assumes no other insert
             ' into that table happened in between.
@@ -578,9 +580,8 @@ Partial Public Class frmPacientes
 
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' The patient row goes first. Readings and treatments are then found through
-            ' Historias_Clinicas rows, which this method does not delete, so the subqueries still
-            ' match them.
+            ' The patient row goes first. Readings and treatments are then found through the
+            ' patient's Historias_Clinicas rows, which go last so the subqueries still match them.
             Dim sql As String = "DELETE FROM Pacientes WHERE ID = @id"
             Using conn As New SQLiteConnection(stringConexionSQL)
                 Dim cmd As New SQLiteCommand(sql, conn)
@@ -596,6 +597,10 @@ Partial Public Class frmPacientes
                 Dim cmdT As New SQLiteCommand("DELETE FROM Tratamientos WHERE ID_HC IN (SELECT ID FROM Historias_Clinicas WHERE ID_Paciente = @id)", conn)
                 cmdT.Parameters.AddWithValue("@id", idPaciente)
                 cmdT.ExecuteNonQuery()
+
+                Dim cmdH As New SQLiteCommand("DELETE FROM Historias_Clinicas WHERE ID_Paciente = @id", conn)
+                cmdH.Parameters.AddWithValue("@id", idPaciente)
+                cmdH.ExecuteNonQuery()
                 conn.Close()
 
             End Using
