@@ -79,6 +79,11 @@ Public Class HistoriasTests
             Assert.Equal("Ana", fila.Cells("Nombre_Paciente").Value)
             Assert.Equal(46, fila.Cells("Edad_Paciente").Value)
             reporte.Close()
+            ' Checking one view while another is checked keeps the one chosen.
+            lectura.chkLineas.Checked = True
+            lectura.ChkNeuro.Checked = True
+            Assert.Equal({False, True}, {lectura.chkLineas.Checked, lectura.ChkNeuro.Checked})
+            Assert.True(lectura.PicNeuroPre.Visible)
             lectura.Close()
         End Using
     End Sub
@@ -115,6 +120,10 @@ Public Class HistoriasTests
             Assert.Empty(f.lstDatos.Items)
             Assert.Equal("", f.cmdAddPre1.Tag)
             Assert.Equal(0, Contar("Lecturas") + Contar("Tratamientos") + Contar("Historias_Clinicas"))
+            ' Deleting the patient deletes his histories too.
+            Guardar(f, f.cmdGuardarLecturas)
+            Responder(AddressOf f.cmdEliminar.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Assert.Equal(0, Contar("Historias_Clinicas"))
         End Using
     End Sub
 

@@ -22,13 +22,15 @@ Public Class MenusTests
                                            End Sub)
     End Sub
 
-    ''' <summary>Herramientas > BackUp or Restaurar: the copy's folder is carpeta.</summary>
-    Private Sub Copiar(ByVal menu As ToolStripMenuItem, ByVal carpeta As String)
+    ''' <summary>Herramientas > BackUp or Restaurar: the copy's folder is carpeta. Returns the messages it shows, answered with respuestas.</summary>
+    Private Function Copiar(ByVal menu As ToolStripMenuItem, ByVal carpeta As String, ParamArray respuestas As DialogResult()) As List(Of String)
+        Dim vistos As List(Of String) = Nothing
         EnDialogo(Of Form)(AddressOf menu.PerformClick, Sub(d)
                                                            d.Controls.Find("txtRuta", True).Single().Text = carpeta
-                                                           CType(d.Controls.Find("cmdImportar", True).Single(), Button).PerformClick()
+                                                           vistos = Responder(AddressOf CType(d.Controls.Find("cmdImportar", True).Single(), Button).PerformClick, respuestas)
                                                        End Sub)
-    End Sub
+        Return vistos
+    End Function
 
     <Fact>
     Public Sub Backup_y_restauracion_copian_la_base_conectada_y_la_ventana_queda_vacia()
@@ -42,12 +44,20 @@ Public Class MenusTests
                 Responder(AddressOf f.cmdNuevo.PerformClick, DialogResult.Yes, DialogResult.OK)
                 Copiar(f.BackUpBaseDeDatosToolStripMenuItem, carpeta)
 
+                ' A second backup into the same folder replaces the first.
                 f.txtDireccion.Text = "Sarmiento 5"
+                Responder(AddressOf f.cmdModificar.PerformClick, DialogResult.Yes, DialogResult.OK)
+                Copiar(f.BackUpBaseDeDatosToolStripMenuItem, carpeta)
+
+                f.txtDireccion.Text = "Belgrano 9"
                 Responder(AddressOf f.cmdModificar.PerformClick, DialogResult.Yes, DialogResult.OK)
                 Copiar(f.RestaurarBaseDeDatosToolStripMenuItem, carpeta)
                 Assert.Equal(Path.Combine(carpeta, "conectada.sqlite"), RutaBase)
-                Assert.Equal("Mitre 100", obtenerDato("Pacientes", "Direccion", "30111222", "Dni", False))
+                Assert.Equal("Sarmiento 5", obtenerDato("Pacientes", "Direccion", "30111222", "Dni", False))
                 Assert.Equal("", f.txtNombre.Text)
+                ' A folder with no backup is refused and the database in use stays.
+                Assert.Single(Copiar(f.RestaurarBaseDeDatosToolStripMenuItem, Path.Combine(carpeta, "vacia"), DialogResult.OK))
+                Assert.Equal("Sarmiento 5", obtenerDato("Pacientes", "Direccion", "30111222", "Dni", False))
             Finally
                 DeleteSetting(Programa, "Config", "Path")
             End Try
@@ -84,6 +94,16 @@ Public Class MenusTests
             Dim vistos = Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.Yes, DialogResult.OK)
             Assert.Equal(Programa & ": Complete: Driver installation successful.", vistos.Last())
             Assert.Equal(1, Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.No, DialogResult.OK).Count)
+            ' With a second package that fails, both outcomes are shown.
+            Dim otro = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "otro.inf")
+            File.WriteAllText(otro, "")
+            Try
+                vistos = Responder(AddressOf f.mnuInstalarDriver.PerformClick, DialogResult.Yes, DialogResult.OK)
+            Finally
+                File.Delete(otro)
+            End Try
+            Assert.Contains("Complete: Driver installation successful.", vistos.Last())
+            Assert.Contains("Driver installation failed. Error code = 0x2.", vistos.Last())
         End Using
     End Sub
 

@@ -93,6 +93,15 @@ Public Class ScannerTests
         End Using
         Assert.Equal(Escaner.Puerto, GetSetting(Programa, "Config", "PortCOM"))
         Assert.Equal("0", GetSetting(Programa, "Config", "AutoPort"))
+        ' With automatic detection no port need be chosen.
+        Using f As New frmPuertoCOM
+            f.Show()
+            f.chkAutomatico.Checked = True
+            f.cboPuertos.SelectedIndex = -1
+            Assert.EndsWith(Recurso.Configuracion_establecida, Responder(AddressOf f.cmdOK.PerformClick, DialogResult.OK).Single())
+        End Using
+        Assert.Equal("", GetSetting(Programa, "Config", "PortCOM"))
+        Assert.Equal("1", GetSetting(Programa, "Config", "AutoPort"))
     End Sub
 
     <Fact>
@@ -118,6 +127,17 @@ Public Class ScannerTests
             escaner.Enviar("36.0 36.5 1")
             Assert.True(Escaner.Esperar(Function() f.picSensor.Left = 295 - 111))
             Assert.False(suena())
+            ' A line whose flag is not a number is dropped on the port's thread, and nothing escapes it.
+            Dim errores As New StringWriter
+            Dim consola = Console.Error
+            Console.SetError(errores)
+            Try
+                escaner.Enviar("36.5 36.0 x")
+                Assert.True(Escaner.Esperar(Function() Grados(f.lblTempIzq) = 36.5 AndAlso Grados(f.lblTempDer) = 36.0))
+            Finally
+                Console.SetError(consola)
+            End Try
+            Assert.DoesNotContain("FormatException", errores.ToString())
         End Using
         Using o As New frmNeuroCalometroOpciones
             o.Show()
@@ -153,6 +173,16 @@ Public Class ScannerTests
             End Using
         End Using
         Assert.Equal(0.0, obtenerDelta())
+    End Sub
+
+    <Fact>
+    Public Sub Las_medias_de_las_lecturas_dividen_por_las_lecturas_guardadas()
+        arrayEstabilizarTemperaturas = New Double(1, 29) {}
+        arrayEstabilizarTemperaturas_2 = New Double(1, 29) {}
+        arrayEstabilizarTemperaturas_3 = New Double(1, 45) {}
+        Assert.Equal(36.0, obtenerBufferTemp(True, 36.0))
+        Assert.Equal(36.0, obtenerBufferTemp2(False, 36.0))
+        Assert.Equal(36.0, obtenerBufferTemp3(True, 36.0))
     End Sub
 
     <Fact>
