@@ -622,7 +622,7 @@ Partial Module modFunctions
             pluma = New Pen(pincel, 5)
             If esIZQ(T2) = True Then
                 _T2 = corregirValor(_T2)
-                df.DrawRectangle(pluma, 185 - Convert.ToInt64(_T2), 110 + indiceY, Convert.ToInt64(_T2), 5)
+                df.DrawRectangle(pluma, 185 - Convert.ToInt64(_T2), 111 + indiceY, Convert.ToInt64(_T2), 5)
                 'Calibracion
                 pincel = New SolidBrush(Color.Green)
                 pluma = New Pen(pincel, 5)
