@@ -578,7 +578,7 @@ Partial Module modFunctions
                 df.DrawRectangle(pluma, 310, 154 + indiceY, Convert.ToInt64(_T4), 6)
                 'Calibracion
                 pincel = New SolidBrush(Color.Green)
-                pluma = New Pen(pincel, 7)
+                pluma = New Pen(pincel, 6)
                 df.DrawRectangle(pluma, 181, 154 + indiceY, 4, 6)
             End If
 
