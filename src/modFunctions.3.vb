@@ -950,6 +950,7 @@ Partial Module modFunctions
 
             ' The caller receives the drawn bitmap. The Graphics object used to draw on it is not
             ' returned.
+            df.Dispose()
             Return bmp
         Catch ex As Exception
             Return Nothing
