@@ -224,6 +224,7 @@ Partial Module modFunctions
             ' The first two points share the S1 difference, so this curve starts with a vertical
             ' segment instead of rising from the zero line like the reading curves.
             g.DrawCurve(pen, p)
+            g.Dispose()
 
             dibujarLecturasTotalLineas = imagen
 
