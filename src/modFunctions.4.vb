@@ -622,6 +622,7 @@ Partial Module modFunctions
             g.DrawString("1,0", FuenteNumeracion, pincel, 468, 6)
             pincel = New SolidBrush(Color.Black)
             g.DrawString("0,4", FuenteNumeracion, pincel, 369, 6)
+            g.Dispose()
 
             dibujarLecturasCervical = imagen
 
