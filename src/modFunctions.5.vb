@@ -130,6 +130,7 @@ Partial Module modFunctions
                                      New Point(offset - Convert.ToInt32(Atlas_D), 0)}
 
             grafico.DrawCurve(pen, Point3)
+            grafico.Dispose()
 
             Return miimg
 
