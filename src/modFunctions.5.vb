@@ -241,6 +241,7 @@ Partial Module modFunctions
                                      New Point(offset - Convert.ToInt32(T12_D), 0)}
 
             grafico.DrawCurve(pen, Point3)
+            grafico.Dispose()
 
             Return miimg
 
