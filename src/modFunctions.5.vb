@@ -557,6 +557,7 @@ Partial Module modFunctions
 
             myBrush = New SolidBrush(Color.Black)
             grafico.DrawString("0,4", myFont, myBrush, 669, 6)
+            grafico.Dispose()
 
             Return miimg
 
