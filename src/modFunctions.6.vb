@@ -310,6 +310,7 @@ Partial Module modFunctions
             grpRight.DrawString("2,0", fontCaption, brPen, 768, 6)
             brPen = New SolidBrush(Color.Black)
             grpRight.DrawString("0,5", fontCaption, brPen, 669, 6)
+            grpRight.Dispose()
 
             dibujarLecturasLumbar_1 = bmpRight
         Catch ex As Exception
