@@ -596,7 +596,7 @@ Partial Module modFunctions
                 g.DrawRectangle(colorBar, 310, 190 + saltoContinuo, Convert.ToInt64(T6Sat), 7)
                 colorEstadoTexto = New SolidBrush(Color.Green)
                 colorBar = New Pen(colorEstadoTexto, 7)
-                g.DrawRectangle(colorBar, 181, 190 + saltoContinuo + 6, 4, 7)
+                g.DrawRectangle(colorBar, 181, 190 + saltoContinuo, 4, 7)
 
             End If
 
