@@ -652,7 +652,7 @@ Partial Module modFunctions
                 T4Sat = Math.Abs(T4Sat)
                 g.DrawRectangle(colorBar, 310, 146 + saltoContinuo, Convert.ToInt64(T4Sat), 6)
                 colorEstadoTexto = New SolidBrush(Color.Green)
-                colorBar = New Pen(colorEstadoTexto, 7)
+                colorBar = New Pen(colorEstadoTexto, 6)
                 g.DrawRectangle(colorBar, 181, 146 + saltoContinuo, 4, 6)
 
             End If
