@@ -1018,6 +1018,7 @@ Partial Module modFunctions
             ' Black is used again for the value drawn on the yellow swatch.
             colorEstadoTexto = New SolidBrush(Color.Black)
             g.DrawString("0,4", fontTexto, colorEstadoTexto, 369, 6)
+            g.Dispose()
 
             ' The bitmap is a new copy of the resource image, so the caller receives its own image
             ' to display or save.
