@@ -332,6 +332,7 @@ Partial Module modFunctions
 
             brocha = New SolidBrush(System.Drawing.Color.Black)
             g.DrawString("0,4", fuente, brocha, 369, 6)
+            g.Dispose()
 
             ' The caller receives the bitmap and is responsible for it.
             Return b    '>TERMINO DE GENERAR OBJETO BITMAP
