@@ -159,6 +159,13 @@ Partial Module modFunctions
                     posy += 25
                 End If
             Next
+            g.Dispose()
+            For n As Integer = 0 To 26
+                bTotal(n).Dispose()
+            Next
+            f.Dispose()
+            sbrush2.Dispose()
+            p2.Dispose()
 
             dibujarafeccionesTotal_1 = b
 
