@@ -308,6 +308,11 @@ Partial Module modFunctions
                 End If
 
             Next
+            g.Dispose()
+            For n As Integer = 0 To 26
+                bBase(n).Dispose()
+                bNerves(n).Dispose()
+            Next
 
             dibujarasistemanerviosoTotal_1 = b
 
