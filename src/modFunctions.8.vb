@@ -11,8 +11,9 @@ Partial Module modFunctions
     ''' True, so success is known only by msgError being empty afterwards.
     ''' </summary>
     Public Function createDataBaseSQLite(ByVal Ruta As String) As Boolean
+        Dim createdb As SQLite.SQLiteConnection = Nothing
         Try
-            Dim createdb As New SQLite.SQLiteConnection()
+            createdb = New SQLite.SQLiteConnection()
             ' CreateFile makes an empty database file at Ruta, overwriting any file already at
             ' that path.
             SQLite.SQLiteConnection.CreateFile(Ruta)
@@ -36,6 +37,8 @@ Partial Module modFunctions
         Catch ex As Exception
             msgError = ex.Message
             createDataBaseSQLite = True
+        Finally
+            If createdb IsNot Nothing Then createdb.Dispose()
         End Try
     End Function
 
