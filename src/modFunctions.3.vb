@@ -578,7 +578,7 @@ Partial Module modFunctions
                 df.DrawRectangle(pluma, 310, 154 + indiceY, Convert.ToInt64(_T4), 6)
                 'Calibracion
                 pincel = New SolidBrush(Color.Green)
-                pluma = New Pen(pincel, 7)
+                pluma = New Pen(pincel, 6)
                 df.DrawRectangle(pluma, 181, 154 + indiceY, 4, 6)
             End If
 
@@ -622,7 +622,7 @@ Partial Module modFunctions
             pluma = New Pen(pincel, 5)
             If esIZQ(T2) = True Then
                 _T2 = corregirValor(_T2)
-                df.DrawRectangle(pluma, 185 - Convert.ToInt64(_T2), 110 + indiceY, Convert.ToInt64(_T2), 5)
+                df.DrawRectangle(pluma, 185 - Convert.ToInt64(_T2), 111 + indiceY, Convert.ToInt64(_T2), 5)
                 'Calibracion
                 pincel = New SolidBrush(Color.Green)
                 pluma = New Pen(pincel, 5)
@@ -950,6 +950,7 @@ Partial Module modFunctions
 
             ' The caller receives the drawn bitmap. The Graphics object used to draw on it is not
             ' returned.
+            df.Dispose()
             Return bmp
         Catch ex As Exception
             Return Nothing

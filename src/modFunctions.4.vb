@@ -224,6 +224,7 @@ Partial Module modFunctions
             ' The first two points share the S1 difference, so this curve starts with a vertical
             ' segment instead of rising from the zero line like the reading curves.
             g.DrawCurve(pen, p)
+            g.Dispose()
 
             dibujarLecturasTotalLineas = imagen
 
@@ -621,6 +622,7 @@ Partial Module modFunctions
             g.DrawString("1,0", FuenteNumeracion, pincel, 468, 6)
             pincel = New SolidBrush(Color.Black)
             g.DrawString("0,4", FuenteNumeracion, pincel, 369, 6)
+            g.Dispose()
 
             dibujarLecturasCervical = imagen
 

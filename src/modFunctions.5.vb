@@ -130,6 +130,7 @@ Partial Module modFunctions
                                      New Point(offset - Convert.ToInt32(Atlas_D), 0)}
 
             grafico.DrawCurve(pen, Point3)
+            grafico.Dispose()
 
             Return miimg
 
@@ -240,6 +241,7 @@ Partial Module modFunctions
                                      New Point(offset - Convert.ToInt32(T12_D), 0)}
 
             grafico.DrawCurve(pen, Point3)
+            grafico.Dispose()
 
             Return miimg
 
@@ -555,6 +557,7 @@ Partial Module modFunctions
 
             myBrush = New SolidBrush(Color.Black)
             grafico.DrawString("0,4", myFont, myBrush, 669, 6)
+            grafico.Dispose()
 
             Return miimg
 

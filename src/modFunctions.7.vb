@@ -596,7 +596,7 @@ Partial Module modFunctions
                 g.DrawRectangle(colorBar, 310, 190 + saltoContinuo, Convert.ToInt64(T6Sat), 7)
                 colorEstadoTexto = New SolidBrush(Color.Green)
                 colorBar = New Pen(colorEstadoTexto, 7)
-                g.DrawRectangle(colorBar, 181, 190 + saltoContinuo + 6, 4, 7)
+                g.DrawRectangle(colorBar, 181, 190 + saltoContinuo, 4, 7)
 
             End If
 
@@ -652,7 +652,7 @@ Partial Module modFunctions
                 T4Sat = Math.Abs(T4Sat)
                 g.DrawRectangle(colorBar, 310, 146 + saltoContinuo, Convert.ToInt64(T4Sat), 6)
                 colorEstadoTexto = New SolidBrush(Color.Green)
-                colorBar = New Pen(colorEstadoTexto, 7)
+                colorBar = New Pen(colorEstadoTexto, 6)
                 g.DrawRectangle(colorBar, 181, 146 + saltoContinuo, 4, 6)
 
             End If
@@ -1018,6 +1018,7 @@ Partial Module modFunctions
             ' Black is used again for the value drawn on the yellow swatch.
             colorEstadoTexto = New SolidBrush(Color.Black)
             g.DrawString("0,4", fontTexto, colorEstadoTexto, 369, 6)
+            g.Dispose()
 
             ' The bitmap is a new copy of the resource image, so the caller receives its own image
             ' to display or save.

@@ -11,8 +11,9 @@ Partial Module modFunctions
     ''' True, so success is known only by msgError being empty afterwards.
     ''' </summary>
     Public Function createDataBaseSQLite(ByVal Ruta As String) As Boolean
+        Dim createdb As SQLite.SQLiteConnection = Nothing
         Try
-            Dim createdb As New SQLite.SQLiteConnection()
+            createdb = New SQLite.SQLiteConnection()
             ' CreateFile makes an empty database file at Ruta, overwriting any file already at
             ' that path.
             SQLite.SQLiteConnection.CreateFile(Ruta)
@@ -36,6 +37,8 @@ Partial Module modFunctions
         Catch ex As Exception
             msgError = ex.Message
             createDataBaseSQLite = True
+        Finally
+            If createdb IsNot Nothing Then createdb.Dispose()
         End Try
     End Function
 
@@ -159,6 +162,13 @@ Partial Module modFunctions
                     posy += 25
                 End If
             Next
+            g.Dispose()
+            For n As Integer = 0 To 26
+                bTotal(n).Dispose()
+            Next
+            f.Dispose()
+            sbrush2.Dispose()
+            p2.Dispose()
 
             dibujarafeccionesTotal_1 = b
 
@@ -300,6 +310,11 @@ Partial Module modFunctions
                     g.DrawImage(bNerves(n), 0, 0, rectangulo, GraphicsUnit.Pixel)
                 End If
 
+            Next
+            g.Dispose()
+            For n As Integer = 0 To 26
+                bBase(n).Dispose()
+                bNerves(n).Dispose()
             Next
 
             dibujarasistemanerviosoTotal_1 = b
