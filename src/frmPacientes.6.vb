@@ -38,9 +38,11 @@ Partial Public Class frmPacientes
         ' The delete cannot be undone, so answering No leaves the database untouched.
         If MsgBox(Recurso.Confirma_eliminar_definitivamente_el_tratamiento, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
+        Dim ConnectionString As SQLiteConnection = Nothing
         Try
 
-            ' Each Catch branch sets the cursor back, because there is no Finally block to do it.
+            ' Each Catch branch sets the cursor back and closes the connection, because there is
+            ' no Finally block to do it.
             Me.Cursor = Cursors.WaitCursor
 
             Dim sSQLCommand As String
@@ -48,7 +50,7 @@ Partial Public Class frmPacientes
             ' integer reaches the SQL text. A Tag that is not numeric throws, and the general
             ' Catch reports it.
             sSQLCommand = String.Format("DELETE FROM Tratamientos WHERE ID_HC = {0}", Convert.ToInt32(lstDatos.SelectedItems(0).Tag))
-            Dim ConnectionString As New SQLiteConnection(stringConexionSQL)
+            ConnectionString = New SQLiteConnection(stringConexionSQL)
             Dim cmd As SQLiteCommand = New SQLiteCommand(sSQLCommand, ConnectionString)
 
             ' Both deletes share this one open connection.
@@ -80,9 +82,11 @@ Partial Public Class frmPacientes
             MsgBox(Recurso.tratamientos_eliminados, MsgBoxStyle.Information)
 
         Catch ex As SQLiteException
+            If ConnectionString IsNot Nothing Then ConnectionString.Close()
             Me.Cursor = Cursors.Default
             MsgBox("Error SQL: " & ex.Message, MsgBoxStyle.Exclamation)
         Catch ex As Exception
+            If ConnectionString IsNot Nothing Then ConnectionString.Close()
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try

@@ -137,6 +137,7 @@ Partial Public Class frmPacientes
     Private Sub mnuNeuroCalometro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNeuroCalometro.Click, cmdNeurocalometro.Click
         Dim f As New frmNeuroCalometro
         f.ShowDialog()
+        f.Dispose()
     End Sub
 #End Region
 #Region "Eventos de la BARRA INFERIOR"
@@ -309,6 +310,7 @@ Partial Public Class frmPacientes
             End If
 
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -465,6 +467,7 @@ Partial Public Class frmPacientes
                 End If
             End If
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -608,6 +611,7 @@ Partial Public Class frmPacientes
                 End If
             End If
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>

@@ -167,6 +167,7 @@ Partial Public Class frmPacientes
 
         End If
 
+        frm.Dispose()
     End Sub
 
     ''' <summary>

@@ -65,6 +65,8 @@ Partial Public Class frmPacientesAbrir
             mAdapter.SelectCommand.Parameters.AddWithValue("@filtro", txtNombre.Text)
             mTable = New DataTable
             mAdapter.Fill(mTable)
+            mAdapter.Dispose()
+            mConexion.Dispose()
             gridPacientes.DataSource = mTable
             gridPacientes.Refresh()
             ' Column indices follow the SELECT order; changing it breaks these lines and the ID

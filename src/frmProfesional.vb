@@ -54,11 +54,12 @@ Public Class frmProfesional
     End Sub
 
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
+        Dim oConn As SQLiteConnection = Nothing
         Try
             Cursor = Cursors.WaitCursor
             Dim sSQL As String
             Dim strConexion As String = stringConexionSQL
-            Dim oConn As New SQLiteConnection(strConexion)
+            oConn = New SQLiteConnection(strConexion)
             Dim oCmd As New SQLiteCommand("SELECT Count(*) FROM Profesionales", oConn)
             oConn.Open()
             ' The row count decides between insert and update. Zero means the table is empty and
@@ -84,6 +85,7 @@ Public Class frmProfesional
                 MsgBox(My.Resources.Recurso.El_profesional_fue_modificado, MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            If oConn IsNot Nothing Then oConn.Close()
             Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try

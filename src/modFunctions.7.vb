@@ -703,7 +703,7 @@ Partial Module modFunctions
 
             If esIZQ(T2) = True Then
                 T2Sat = Math.Abs(T2Sat)
-                g.DrawRectangle(colorBar, 185 - Convert.ToInt64(T2Sat), 110 + saltoContinuo, Convert.ToInt64(T2Sat), 5)
+                g.DrawRectangle(colorBar, 185 - Convert.ToInt64(T2Sat), 111 + saltoContinuo, Convert.ToInt64(T2Sat), 5)
                 colorEstadoTexto = New SolidBrush(Color.Green)
                 colorBar = New Pen(colorEstadoTexto, 5)
                 g.DrawRectangle(colorBar, 310, 111 + saltoContinuo, 4, 5)

@@ -516,6 +516,7 @@ Partial Module modFunctions
     ''' msgError set. Callers must test for that marker rather than for an empty string.
     ''' </summary>
     Public Function obtenerDato(ByVal nombreTabla As String, ByVal returnCampo As String, ByVal datoParaBuscar As String, ByVal campoDondeBuscar As String, ByVal esNumerico As Boolean) As String
+        Dim conexion As SQLiteConnection = Nothing
         Try
             Dim consulta As String
             Dim valorBuscado As Object
@@ -531,13 +532,14 @@ Partial Module modFunctions
             End If
 
             Dim resultado As String
-            Dim conexion As New SQLiteConnection(stringConexionSQL)
+            conexion = New SQLiteConnection(stringConexionSQL)
             Dim comando As New SQLiteCommand(consulta, conexion)
             comando.Parameters.AddWithValue("@dato", valorBuscado)
             conexion.Open()
             ' ExecuteScalar gives Nothing when no row matches, and CStr turns that into an empty
             ' string. So a missing record and an empty stored value both come back as "<<error>>".
-            ' A NULL column value makes CStr throw and ends in the generic catch.
+            ' A NULL column value makes CStr throw and ends in the generic catch; the Finally
+            ' closes the connection on that path too.
             resultado = CStr(comando.ExecuteScalar())
             conexion.Close()
 
@@ -555,6 +557,8 @@ Partial Module modFunctions
         Catch ex As Exception
             msgError = ex.Message
             Return "<<error>>"
+        Finally
+            If conexion IsNot Nothing Then conexion.Close()
         End Try
     End Function
 
