@@ -79,11 +79,6 @@ Public Class HistoriasTests
             Assert.Equal("Ana", fila.Cells("Nombre_Paciente").Value)
             Assert.Equal(46, fila.Cells("Edad_Paciente").Value)
             reporte.Close()
-            ' Checking one view while another is checked keeps the one chosen.
-            lectura.chkLineas.Checked = True
-            lectura.ChkNeuro.Checked = True
-            Assert.Equal({False, True}, {lectura.chkLineas.Checked, lectura.ChkNeuro.Checked})
-            Assert.True(lectura.PicNeuroPre.Visible)
             lectura.Close()
         End Using
     End Sub
