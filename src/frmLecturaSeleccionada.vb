@@ -300,23 +300,28 @@ Public Class frmLecturaSeleccionada
     End Sub
 
 
+    ''' <summary>Whether any view box is checked; a box just unchecked is not.</summary>
+    Private Function algunaVistaMarcada() As Boolean
+        Return chkLineas.Checked OrElse ChkNeuro.Checked OrElse ChkOrganos.Checked OrElse ChkVertebras.Checked
+    End Function
+
     Private Sub chkLineas_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLineas.CheckedChanged
         ' Checked is a Boolean passed to an Integer parameter, so unchecked arrives as 0 and
         ' checked as -1; the visualizar methods treat any non-zero value as on. A box unchecked
         ' because another was checked leaves that one's view as it is.
-        If chkLineas.Checked OrElse Not (ChkNeuro.Checked OrElse ChkOrganos.Checked OrElse ChkVertebras.Checked) Then visualizarGrafico(chkLineas.Checked)
+        If chkLineas.Checked OrElse Not algunaVistaMarcada() Then visualizarGrafico(chkLineas.Checked)
     End Sub
 
     Private Sub ChkNeuro_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkNeuro.CheckedChanged
-        If ChkNeuro.Checked OrElse Not (chkLineas.Checked OrElse ChkOrganos.Checked OrElse ChkVertebras.Checked) Then visualizarNeuro(ChkNeuro.Checked)
+        If ChkNeuro.Checked OrElse Not algunaVistaMarcada() Then visualizarNeuro(ChkNeuro.Checked)
     End Sub
 
     Private Sub ChkOrganos_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkOrganos.CheckedChanged
-        If ChkOrganos.Checked OrElse Not (chkLineas.Checked OrElse ChkNeuro.Checked OrElse ChkVertebras.Checked) Then visualizarOrganos(ChkOrganos.Checked)
+        If ChkOrganos.Checked OrElse Not algunaVistaMarcada() Then visualizarOrganos(ChkOrganos.Checked)
     End Sub
 
     Private Sub ChkVertebras_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkVertebras.CheckedChanged
-        If ChkVertebras.Checked OrElse Not (chkLineas.Checked OrElse ChkNeuro.Checked OrElse ChkOrganos.Checked) Then visualizarVertebras(ChkVertebras.Checked)
+        If ChkVertebras.Checked OrElse Not algunaVistaMarcada() Then visualizarVertebras(ChkVertebras.Checked)
     End Sub
 
 End Class

@@ -155,9 +155,7 @@ Partial Public Class frmDriverScanner32
         args = DirectCast(e.Result, backgroundWorkerArgs)
         ' Every message reaches msgError, one a line, so each .inf file's outcome and the note
         ' lines of ERROR_NO_SUCH_DEVINST are shown. Every path in DoWork adds at least one message.
-        For Each str As String In args.resultStrings
-            msgError = If(msgError = "", str, msgError & vbCrLf & str)
-        Next
+        msgError = String.Join(vbCrLf, args.resultStrings)
         ' Both modes set OK, so the caller has to read msgError to learn the outcome. Setting
         ' DialogResult closes the form when it is shown modally.
         If args.mode = AUTO_INSTALL Then
@@ -378,11 +376,8 @@ Partial Public Class frmDriverScanner64
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Dim args As New backgroundWorkerArgs()
         args = DirectCast(e.Result, backgroundWorkerArgs)
-        Dim str As String
         ' Every message reaches msgError, one a line, so later files and note lines are shown too.
-        For Each str In args.resultStrings
-            msgError = If(msgError = "", str, msgError & vbCrLf & str)
-        Next
+        msgError = String.Join(vbCrLf, args.resultStrings)
         ' Both modes set OK, so the caller has to read msgError to learn the outcome.
         If args.mode = AUTO_INSTALL Then
             Me.DialogResult = DialogResult.OK
