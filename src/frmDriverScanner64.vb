@@ -97,8 +97,8 @@ Partial Public Class frmDriverScanner64
 #Region "Common code"
 
     Private Class backgroundWorkerArgs
-        Public mode As UInteger = 1
-        Public operation As UInteger = 1
+        Public mode As UInteger = AUTO_INSTALL
+        Public operation As UInteger = INSTALL_DRIVERS
         Public resultStrings As IList(Of String) = New List(Of String)()
     End Class
 #End Region
