@@ -125,8 +125,7 @@ Public Class CachedcrystalReportVistaPrevia_GraficosCortos
     ''' Returns Nothing, so no customized cache key is supplied.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
     
     ''' <summary>

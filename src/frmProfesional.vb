@@ -13,8 +13,7 @@ Public Class frmProfesional
 
         Try
             Cursor = Cursors.WaitCursor
-            Dim strConexion As String = stringConexionSQL
-            Dim oConn As New SQLiteConnection(strConexion)
+            Dim oConn As New SQLiteConnection(stringConexionSQL)
             ' Fill opens and closes the connection itself.
             Dim oDad As New SQLiteDataAdapter("SELECT * FROM Profesionales", oConn)
             Dim dt As New DataTable
@@ -58,8 +57,7 @@ Public Class frmProfesional
         Try
             Cursor = Cursors.WaitCursor
             Dim sSQL As String
-            Dim strConexion As String = stringConexionSQL
-            oConn = New SQLiteConnection(strConexion)
+            oConn = New SQLiteConnection(stringConexionSQL)
             Dim oCmd As New SQLiteCommand("SELECT Count(*) FROM Profesionales", oConn)
             oConn.Open()
             ' The row count decides between insert and update. Zero means the table is empty and
