@@ -120,11 +120,7 @@ Partial Public Class frmDriverScanner64
 
     End Sub
 
-    ''' <summary>
-    ''' This handles the 64-bit form's Load through Handles MyBase.Load, and the 32 in its name has
-    ''' no effect.
-    ''' </summary>
-    Private Sub frmDriverScanner32_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDriverScanner64_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim args As New backgroundWorkerArgs()
 
         If BackgroundWorker1.IsBusy Then
