@@ -48,9 +48,9 @@ Partial Public Class frmPacientes
             ' shows Listado.
             Dim SqlT2 As New SQLiteCommand("SELECT ID_Tipo FROM Tratamientos WHERE ID_HC = @id", conn)
             SqlT2.Parameters.AddWithValue("@id", ID)
-            Dim countT2 As Integer = SqlT2.ExecuteScalar()
+            Dim idTipo As Integer = SqlT2.ExecuteScalar()
 
-            If countT2 = 0 Then
+            If idTipo = 0 Then
                 lvi.SubItems.Add(My.Resources.Recurso.Ajustes)
             Else
                 lvi.SubItems.Add(My.Resources.Recurso.Listado)
