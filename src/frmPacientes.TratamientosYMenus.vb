@@ -38,7 +38,7 @@ Partial Public Class frmPacientes
         ' The delete cannot be undone, so answering No leaves the database untouched.
         If MsgBox(Recurso.Confirma_eliminar_definitivamente_el_tratamiento, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-        Dim ConnectionString As SQLiteConnection = Nothing
+        Dim conn As SQLiteConnection = Nothing
         Try
 
             ' Each Catch branch sets the cursor back and closes the connection, because there is
@@ -50,11 +50,11 @@ Partial Public Class frmPacientes
             ' integer reaches the SQL text. A Tag that is not numeric throws, and the general
             ' Catch reports it.
             sSQLCommand = String.Format("DELETE FROM Tratamientos WHERE ID_HC = {0}", Convert.ToInt32(lstDatos.SelectedItems(0).Tag))
-            ConnectionString = New SQLiteConnection(stringConexionSQL)
-            Dim cmd As SQLiteCommand = New SQLiteCommand(sSQLCommand, ConnectionString)
+            conn = New SQLiteConnection(stringConexionSQL)
+            Dim cmd As SQLiteCommand = New SQLiteCommand(sSQLCommand, conn)
 
             ' Both deletes share this one open connection.
-            ConnectionString.Open()
+            conn.Open()
             cmd.ExecuteNonQuery()
 
             ' Treatment rows point at the history through ID_HC, so they are removed first. The
@@ -62,7 +62,7 @@ Partial Public Class frmPacientes
             ' without its treatments, or the other way round.
             If lstDatos.SelectedItems(0).SubItems(2).Text = "No" Then
                 sSQLCommand = String.Format("DELETE FROM Historias_Clinicas WHERE ID = {0}", Convert.ToInt32(lstDatos.SelectedItems(0).Tag))
-                cmd = New SQLiteCommand(sSQLCommand, ConnectionString)
+                cmd = New SQLiteCommand(sSQLCommand, conn)
                 cmd.ExecuteNonQuery()
                 ' The list entry is removed last, because SelectedItems(0) supplies the Tag and
                 ' the column text used above.
@@ -74,7 +74,7 @@ Partial Public Class frmPacientes
 
             End If
 
-            ConnectionString.Close()
+            conn.Close()
             ' Clears the treatment display so it no longer shows rows that were just deleted.
             limpiarTratamientos()
 
@@ -82,11 +82,11 @@ Partial Public Class frmPacientes
             MsgBox(Recurso.tratamientos_eliminados, MsgBoxStyle.Information)
 
         Catch ex As SQLiteException
-            If ConnectionString IsNot Nothing Then ConnectionString.Close()
+            If conn IsNot Nothing Then conn.Close()
             Me.Cursor = Cursors.Default
             MsgBox("Error SQL: " & ex.Message, MsgBoxStyle.Exclamation)
         Catch ex As Exception
-            If ConnectionString IsNot Nothing Then ConnectionString.Close()
+            If conn IsNot Nothing Then conn.Close()
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
