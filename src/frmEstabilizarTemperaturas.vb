@@ -111,7 +111,7 @@ Partial Public Class frmEstabilizarTemperaturas
             Dim posicionSensor As Double
             datosPuerto = portCom.ReadLine()        'adquiero los datos de la lectura del puerto serial
             datosRecibidos = Split(datosPuerto, ",")
-            If datosRecibidos(7) = "00496" Then     ' 0 id = 496 para Neurocalometro
+            If datosRecibidos(7) = versionScanner Then     ' 0 id = 496 para Neurocalometro
                 If Encontrado = False Then
                     Encontrado = True
                     toolState.Image = My.Resources.OK

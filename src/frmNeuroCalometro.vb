@@ -125,11 +125,11 @@ Public Class frmNeuroCalometro
         Try
             ' ReadLine blocks until a newline arrives and runs on the serial port's thread, which is
             ' why cross-thread checks are turned off at load. A valid frame has at least 8
-            ' comma-separated fields, with the marker "00496" in field 7.
+            ' comma-separated fields, with the marker versionScanner in field 7.
             Dim datos() As String = Split(portCom.ReadLine, ",")
 
             'Cabecera de los datos que nos manda
-            If datos.Length > 7 AndAlso datos(7) = "00496" Then
+            If datos.Length > 7 AndAlso datos(7) = versionScanner Then
 
                 If (Encontrado = False) Then
                     Encontrado = True

@@ -90,7 +90,7 @@ Public Class frmPuertoCOM
         ' The reply's eighth comma-separated field (index 7) decides which message is shown; a
         ' shorter reply has none, and is not this device.
         Dim resultado As String = Split(stringReturn, ",").ElementAtOrDefault(7)
-        If resultado = "00496" Then
+        If resultado = versionScanner Then
             MsgBox(My.Resources.Recurso.Dispositivo_conectado_en & " " & portCOM.PortName, MsgBoxStyle.Information)
         Else
             MsgBox(My.Resources.Recurso.Dispositivo_incompatible_con_el_sistema, MsgBoxStyle.Critical)

@@ -109,8 +109,8 @@ Public Class frmverificador
             arrayStringRetorno = Strings.Split(stringRetorno, ",")
 
 
-            ' Only a line with at least 8 fields and "00496" in field 7 is taken as this device.
-            If arrayStringRetorno.Length > 7 AndAlso arrayStringRetorno(7) = "00496" Then
+            ' Only a line with at least 8 fields and versionScanner in field 7 is taken as this device.
+            If arrayStringRetorno.Length > 7 AndAlso arrayStringRetorno(7) = versionScanner Then
 
                 If Encontrado = False Then
                     Encontrado = True
@@ -124,7 +124,7 @@ Public Class frmverificador
 
                 Dim tempIzq As Double = Convert.ToDouble(arrayStringRetorno(3))
                 Dim tempDer As Double = Convert.ToDouble(arrayStringRetorno(4))
-                fileLect = "00496"
+                fileLect = versionScanner
                 fileLect = fileLect & " contador ;" & contTimer & "; TI com;" & tempIzq & "; TD com;" & tempDer & ";"
                 ' Raw count times 0.02 minus 273.16, e.g. 15000 gives 300 - 273.16 = 26.84.
                 tempIzq = tempIzq * 0.02 - 273.16
