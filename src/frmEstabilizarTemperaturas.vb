@@ -123,8 +123,8 @@ Partial Public Class frmEstabilizarTemperaturas
                 tempIZQ = Convert.ToDouble(datosRecibidos(3))   'obtengo el valor de temperatura en bits del pot izq
                 tempDER = Convert.ToDouble(datosRecibidos(4))   ',, der
                 'obtengo el calculo en formato  en grados celsius
-                tempIZQ = tempIZQ * 0.02 - 273.16
-                tempDER = tempDER * 0.02 - 273.16
+                tempIZQ = tempIZQ * regulador1 - regulador2
+                tempDER = tempDER * regulador1 - regulador2
                 'REALIZO AQUI EL PROCESO DE ESTABILIZACIÓN, PARA OBTENER LECTURAS MAS ESTABLES DE LAS TEMPERATURAS
                 tempIZQ = obtenerBufferTemp3(True, tempIZQ)
                 tempDER = obtenerBufferTemp3(False, tempDER)

@@ -149,9 +149,10 @@ Public Class frmNeuroCalometro
                 Dim TempL As Double = Convert.ToDouble(datos(3))
                 Dim TempR As Double = Convert.ToDouble(datos(4))
 
-                ' Raw count to degrees. For example, 15500 * 0.02 - 273.16 = 36.84.
-                TempL = TempL * 0.02 - 273.16
-                TempR = TempR * 0.02 - 273.16
+                ' Raw count to degrees, times regulador1 (0.02) minus regulador2 (273.16). For
+                ' example, 15500 * 0.02 - 273.16 = 36.84.
+                TempL = TempL * regulador1 - regulador2
+                TempR = TempR * regulador1 - regulador2
 
                 'CALCULO DE LA MEDIA
                 TempL = obtenerBufferTemp(True, TempL)

@@ -126,9 +126,10 @@ Public Class frmverificador
                 Dim tempDer As Double = Convert.ToDouble(arrayStringRetorno(4))
                 fileLect = versionScanner
                 fileLect = fileLect & " contador ;" & contTimer & "; TI com;" & tempIzq & "; TD com;" & tempDer & ";"
-                ' Raw count times 0.02 minus 273.16, e.g. 15000 gives 300 - 273.16 = 26.84.
-                tempIzq = tempIzq * 0.02 - 273.16
-                tempDer = tempDer * 0.02 - 273.16
+                ' Raw count times regulador1 (0.02) minus regulador2 (273.16), e.g. 15000 gives
+                ' 300 - 273.16 = 26.84.
+                tempIzq = tempIzq * regulador1 - regulador2
+                tempDer = tempDer * regulador1 - regulador2
                 fileLect = fileLect & " TI ;" & tempIzq & ";TD ;" & tempDer & ";"
                 ' Appends one line per reading; any file error shows up in the message box below.
                 My.Computer.FileSystem.WriteAllText(fileLog, fileLect & vbNewLine, True)
