@@ -272,8 +272,7 @@ no_locate:
                 totalTempDER = totalTempDER / 30
                 Dim tempIzqvspder As Double = totalTempIZQ - totalTempDER
                 tempIzqvspder = tempIzqvspder / 2
-                Dim estareturn As Boolean = cargarNuevoDelta(tempIzqvspder)
-                If estareturn = True Then
+                If cargarNuevoDelta(tempIzqvspder) Then
                     Delta = obtenerDelta()
                     MsgBox(My.Resources.Recurso.Estabilizacion_de_temperatura_correcta, MsgBoxStyle.Information)
                 Else

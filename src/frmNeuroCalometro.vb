@@ -348,9 +348,7 @@ Public Class frmNeuroCalometro
 
             ' Prevents restarting the loop on every reading while the alarm is already sounding.
             If isPlay Then Exit Sub
-            Dim playS As String = Application.StartupPath
-
-            Dim sp As New Media.SoundPlayer(playS & "\beep-08b.wav")
+            Dim sp As New Media.SoundPlayer(Application.StartupPath & "\beep-08b.wav")
 
             sp.PlayLooping()
 
@@ -365,9 +363,7 @@ Public Class frmNeuroCalometro
     Private Sub stopSound()
 
         Try
-            Dim playS As String = Application.StartupPath
-
-            Dim sp As New Media.SoundPlayer(playS & "\beep-08b.wav")
+            Dim sp As New Media.SoundPlayer(Application.StartupPath & "\beep-08b.wav")
 
             sp.Stop()
 

@@ -22,9 +22,8 @@ Public Class frmNeuroCalometroOpciones
     Try
       Me.Text = My.Resources.Recurso.Aviso_acustico
       cmdNuevo.Text = My.Resources.Recurso.Guardar
-      Dim iSound As Integer = Convert.ToInt32(GetSetting(Application.ProductName, "Config", "AcusticSound", "4"))
       ' A stored value outside 0 to 6 throws and is reported by the Catch.
-      trackBarSound.Value = iSound
+      trackBarSound.Value = Convert.ToInt32(GetSetting(Application.ProductName, "Config", "AcusticSound", "4"))
       ' Setting Value in code does not raise Scroll, so the label is refreshed here; otherwise it
       ' keeps the designer's "0.8".
       trackBarSound_Scroll(Nothing, Nothing)

@@ -89,8 +89,7 @@ Public Class frmPuertoCOM
     Private Sub controlarString()
         ' The reply's eighth comma-separated field (index 7) decides which message is shown; a
         ' shorter reply has none, and is not this device.
-        Dim resultado As String = Split(stringReturn, ",").ElementAtOrDefault(7)
-        If resultado = versionScanner Then
+        If Split(stringReturn, ",").ElementAtOrDefault(7) = versionScanner Then
             MsgBox(My.Resources.Recurso.Dispositivo_conectado_en & " " & portCOM.PortName, MsgBoxStyle.Information)
         Else
             MsgBox(My.Resources.Recurso.Dispositivo_incompatible_con_el_sistema, MsgBoxStyle.Critical)
