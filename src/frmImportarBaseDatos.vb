@@ -108,10 +108,10 @@ Public Class frmImportarBaseDatos
             Dim connAccess As New OleDbConnection(constringAccess)
 
             Dim adapterAccess As New OleDbDataAdapter("SELECT * FROM Profesional", connAccess)
-            Dim dtProfesionales As New DataTable
+            Dim dtAccess As New DataTable
             ' Fill opens connAccess itself when it is closed and closes it again afterwards. The
             ' Access connection is never opened by hand here.
-            adapterAccess.Fill(dtProfesionales)
+            adapterAccess.Fill(dtAccess)
 
             ' SQLite stays open for the whole import. Adapters given an already open connection
             ' leave it open, so every insert goes through this one connection.
@@ -123,20 +123,20 @@ Public Class frmImportarBaseDatos
             Dim cmd = New SQLiteCommand(sql, connSQLite)
             cmd.ExecuteNonQuery()
 
-            For iNd = 0 To dtProfesionales.Rows.Count - 1
+            For iNd = 0 To dtAccess.Rows.Count - 1
                 sql = "INSERT INTO Profesionales(Nombre, Direccion, Localidad, Provincia, Telefono, Mail, Matricula, Especialidad, Silueta) VALUES(@Nombre, @Direccion, @Localidad, @Provincia, @Telefono, @Mail, @Matricula, @Especialidad, @Silueta)"
                 cmd = New SQLiteCommand(sql, connSQLite)
-                cmd.Parameters.AddWithValue("@Nombre", dtProfesionales.Rows(iNd).Item("Nombre").ToString())
-                cmd.Parameters.AddWithValue("@Direccion", dtProfesionales.Rows(iNd).Item("Direccion").ToString())
-                cmd.Parameters.AddWithValue("@Localidad", dtProfesionales.Rows(iNd).Item("Localidad").ToString())
-                cmd.Parameters.AddWithValue("@Provincia", dtProfesionales.Rows(iNd).Item("Provincia").ToString())
-                cmd.Parameters.AddWithValue("@Telefono", dtProfesionales.Rows(iNd).Item("Telefono").ToString())
-                cmd.Parameters.AddWithValue("@Mail", dtProfesionales.Rows(iNd).Item("Mail").ToString())
-                cmd.Parameters.AddWithValue("@Matricula", dtProfesionales.Rows(iNd).Item("Matricula").ToString())
-                cmd.Parameters.AddWithValue("@Especialidad", dtProfesionales.Rows(iNd).Item("Especialidad").ToString())
+                cmd.Parameters.AddWithValue("@Nombre", dtAccess.Rows(iNd).Item("Nombre").ToString())
+                cmd.Parameters.AddWithValue("@Direccion", dtAccess.Rows(iNd).Item("Direccion").ToString())
+                cmd.Parameters.AddWithValue("@Localidad", dtAccess.Rows(iNd).Item("Localidad").ToString())
+                cmd.Parameters.AddWithValue("@Provincia", dtAccess.Rows(iNd).Item("Provincia").ToString())
+                cmd.Parameters.AddWithValue("@Telefono", dtAccess.Rows(iNd).Item("Telefono").ToString())
+                cmd.Parameters.AddWithValue("@Mail", dtAccess.Rows(iNd).Item("Mail").ToString())
+                cmd.Parameters.AddWithValue("@Matricula", dtAccess.Rows(iNd).Item("Matricula").ToString())
+                cmd.Parameters.AddWithValue("@Especialidad", dtAccess.Rows(iNd).Item("Especialidad").ToString())
                 ' ImgSilueta is passed as is, without ToString, so image bytes stay binary instead
                 ' of being turned into text.
-                cmd.Parameters.AddWithValue("@Silueta", dtProfesionales.Rows(iNd).Item("ImgSilueta"))
+                cmd.Parameters.AddWithValue("@Silueta", dtAccess.Rows(iNd).Item("ImgSilueta"))
                 cmd.ExecuteNonQuery()
             Next
 
@@ -148,9 +148,9 @@ Public Class frmImportarBaseDatos
             My.Application.DoEvents()
 
             adapterAccess = New OleDbDataAdapter("SELECT * FROM Pacientes", connAccess)
-            ' From here on dtProfesionales holds the source Pacientes rows, not practitioners.
-            dtProfesionales = New DataTable
-            adapterAccess.Fill(dtProfesionales)
+            ' From here on dtAccess holds the source Pacientes rows, not practitioners.
+            dtAccess = New DataTable
+            adapterAccess.Fill(dtAccess)
 
             Dim daPacientes As New SQLiteDataAdapter("SELECT * FROM Pacientes", connSQLite)
             ' The command builder derives the INSERT command from the SELECT * query. Without it,
@@ -160,20 +160,20 @@ Public Class frmImportarBaseDatos
             daPacientes.Fill(tbPacientes)
 
             progImport.Minimum = 0
-            progImport.Maximum = dtProfesionales.Rows.Count
+            progImport.Maximum = dtAccess.Rows.Count
             progImport.Visible = True
 
             My.Application.DoEvents()
 
-            For iNd = 0 To dtProfesionales.Rows.Count - 1
+            For iNd = 0 To dtAccess.Rows.Count - 1
                 ' The import runs on the UI thread. DoEvents lets the progress bar and cursor
                 ' repaint between steps.
                 My.Application.DoEvents()
                 Dim row As DataRow = tbPacientes.NewRow
-                row.Item("Nombre") = dtProfesionales.Rows(iNd).Item("Nombre")
+                row.Item("Nombre") = dtAccess.Rows(iNd).Item("Nombre")
                 ' Only the exact text "MASCULINO" maps to Masculino. Any other value is imported
                 ' as Femenino.
-                If dtProfesionales.Rows(iNd).Item("Sexo") = "MASCULINO" Then
+                If dtAccess.Rows(iNd).Item("Sexo") = "MASCULINO" Then
                     row.Item("Sexo") = "Masculino"
                 Else
                     row.Item("Sexo") = "Femenino"
@@ -181,14 +181,14 @@ Public Class frmImportarBaseDatos
                 row.Item("Dni") = ""
                 ' The birth date is stored as text in yyyy-MM-dd HH:mm:ss form, with the time
                 ' forced to midnight. For example, 1985-07-14 00:00:00.
-                row.Item("Nacimiento") = Convert.ToDateTime(dtProfesionales.Rows(iNd).Item("Fecha_Nacimiento") & " 00:00:00").ToString("yyyy-MM-dd HH:mm:ss")
-                row.Item("Direccion") = dtProfesionales.Rows(iNd).Item("Direccion")
-                row.Item("Localidad") = dtProfesionales.Rows(iNd).Item("Localidad")
+                row.Item("Nacimiento") = Convert.ToDateTime(dtAccess.Rows(iNd).Item("Fecha_Nacimiento") & " 00:00:00").ToString("yyyy-MM-dd HH:mm:ss")
+                row.Item("Direccion") = dtAccess.Rows(iNd).Item("Direccion")
+                row.Item("Localidad") = dtAccess.Rows(iNd).Item("Localidad")
                 row.Item("Provincia") = ""
-                row.Item("Telefono") = dtProfesionales.Rows(iNd).Item("Telefono")
+                row.Item("Telefono") = dtAccess.Rows(iNd).Item("Telefono")
                 ' Mail addresses are lowercased on import.
-                row.Item("Mail") = LCase(dtProfesionales.Rows(iNd).Item("Mail").ToString())
-                row.Item("Observaciones") = dtProfesionales.Rows(iNd).Item("Comentarios")
+                row.Item("Mail") = LCase(dtAccess.Rows(iNd).Item("Mail").ToString())
+                row.Item("Observaciones") = dtAccess.Rows(iNd).Item("Comentarios")
 
                 tbPacientes.Rows.Add(row)
                 ' DataAdapter.Update sends only rows still marked Added and marks them unchanged
@@ -207,7 +207,7 @@ Public Class frmImportarBaseDatos
                 ' OLE DB binds ? placeholders by position, so the parameter name given below is
                 ' not used for matching.
                 Dim adapterHC As New OleDbDataAdapter("SELECT * FROM Dato_Pacientes WHERE ID_Paciente = ?", connAccess)
-                adapterHC.SelectCommand.Parameters.AddWithValue("@ID_Paciente", dtProfesionales.Rows(iNd).Item("ID"))
+                adapterHC.SelectCommand.Parameters.AddWithValue("@ID_Paciente", dtAccess.Rows(iNd).Item("ID"))
                 Dim dtHC As New DataTable
                 adapterHC.Fill(dtHC)
 
