@@ -111,7 +111,7 @@ Partial Public Class frmEstabilizarTemperaturas
             Dim posicionSensor As Double
             datosPuerto = portCom.ReadLine()        'adquiero los datos de la lectura del puerto serial
             datosRecibidos = Split(datosPuerto, ",")
-            If datosRecibidos(7) = "00496" Then     ' 0 id = 496 para Neurocalometro
+            If datosRecibidos(7) = versionScanner Then     ' 0 id = 496 para Neurocalometro
                 If Encontrado = False Then
                     Encontrado = True
                     toolState.Image = My.Resources.OK
@@ -123,8 +123,8 @@ Partial Public Class frmEstabilizarTemperaturas
                 tempIZQ = Convert.ToDouble(datosRecibidos(3))   'obtengo el valor de temperatura en bits del pot izq
                 tempDER = Convert.ToDouble(datosRecibidos(4))   ',, der
                 'obtengo el calculo en formato  en grados celsius
-                tempIZQ = tempIZQ * 0.02 - 273.16
-                tempDER = tempDER * 0.02 - 273.16
+                tempIZQ = tempIZQ * regulador1 - regulador2
+                tempDER = tempDER * regulador1 - regulador2
                 'REALIZO AQUI EL PROCESO DE ESTABILIZACIÓN, PARA OBTENER LECTURAS MAS ESTABLES DE LAS TEMPERATURAS
                 tempIZQ = obtenerBufferTemp3(True, tempIZQ)
                 tempDER = obtenerBufferTemp3(False, tempDER)
@@ -272,8 +272,7 @@ no_locate:
                 totalTempDER = totalTempDER / 30
                 Dim tempIzqvspder As Double = totalTempIZQ - totalTempDER
                 tempIzqvspder = tempIzqvspder / 2
-                Dim estareturn As Boolean = cargarNuevoDelta(tempIzqvspder)
-                If estareturn = True Then
+                If cargarNuevoDelta(tempIzqvspder) Then
                     Delta = obtenerDelta()
                     MsgBox(My.Resources.Recurso.Estabilizacion_de_temperatura_correcta, MsgBoxStyle.Information)
                 Else

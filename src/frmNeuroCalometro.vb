@@ -125,11 +125,11 @@ Public Class frmNeuroCalometro
         Try
             ' ReadLine blocks until a newline arrives and runs on the serial port's thread, which is
             ' why cross-thread checks are turned off at load. A valid frame has at least 8
-            ' comma-separated fields, with the marker "00496" in field 7.
+            ' comma-separated fields, with the marker versionScanner in field 7.
             Dim datos() As String = Split(portCom.ReadLine, ",")
 
             'Cabecera de los datos que nos manda
-            If datos.Length > 7 AndAlso datos(7) = "00496" Then
+            If datos.Length > 7 AndAlso datos(7) = versionScanner Then
 
                 If (Encontrado = False) Then
                     Encontrado = True
@@ -149,9 +149,10 @@ Public Class frmNeuroCalometro
                 Dim TempL As Double = Convert.ToDouble(datos(3))
                 Dim TempR As Double = Convert.ToDouble(datos(4))
 
-                ' Raw count to degrees. For example, 15500 * 0.02 - 273.16 = 36.84.
-                TempL = TempL * 0.02 - 273.16
-                TempR = TempR * 0.02 - 273.16
+                ' Raw count to degrees, times regulador1 (0.02) minus regulador2 (273.16). For
+                ' example, 15500 * 0.02 - 273.16 = 36.84.
+                TempL = TempL * regulador1 - regulador2
+                TempR = TempR * regulador1 - regulador2
 
                 'CALCULO DE LA MEDIA
                 TempL = obtenerBufferTemp(True, TempL)
@@ -347,9 +348,7 @@ Public Class frmNeuroCalometro
 
             ' Prevents restarting the loop on every reading while the alarm is already sounding.
             If isPlay Then Exit Sub
-            Dim playS As String = Application.StartupPath
-
-            Dim sp As New Media.SoundPlayer(playS & "\beep-08b.wav")
+            Dim sp As New Media.SoundPlayer(Application.StartupPath & "\beep-08b.wav")
 
             sp.PlayLooping()
 
@@ -364,9 +363,7 @@ Public Class frmNeuroCalometro
     Private Sub stopSound()
 
         Try
-            Dim playS As String = Application.StartupPath
-
-            Dim sp As New Media.SoundPlayer(playS & "\beep-08b.wav")
+            Dim sp As New Media.SoundPlayer(Application.StartupPath & "\beep-08b.wav")
 
             sp.Stop()
 
