@@ -252,7 +252,7 @@ no_locate:
 #End Region
     End Sub
 
-    Private Sub frmNeuroCalometro_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmEstabilizarTemperaturas_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         timerControl.Enabled = False
         portCom.Close()
     End Sub

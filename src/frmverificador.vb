@@ -24,7 +24,7 @@ Public Class frmverificador
     Dim picsensorpos As Int32
     Dim fileLect As String
     Dim fileLog As String = "c:\logCYVINIX\LOG.txt"
-    Private Sub frmEstabilizarTemperaturas_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmverificador_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         Dim clone As CultureInfo = CType(System.Windows.Forms.Application.CurrentCulture.Clone(), CultureInfo)
 
@@ -214,7 +214,7 @@ salirFor:
 
     End Sub
 
-    Private Sub frmNeuroCalometro_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmverificador_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Stop the timer first so a tick cannot reopen the port after it is closed.
         timerControl.Enabled = False
         portCom.Close()
