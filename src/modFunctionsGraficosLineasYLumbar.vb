@@ -21,18 +21,18 @@ Partial Module modFunctions
                                            ByVal Atlas_I As Double, ByVal Atlas_D As Double, ByVal fondoBlanco As Boolean) As Drawing.Image
 
         Try
-            ' The left-minus-right difference is scaled by 150 px per unit, and a positive result
-            ' moves the point left of the centre line. For example, T1_I 0.3 and T1_D 0.1 give 30,
-            ' so the point sits at x = 240.
-            Dim factorT1 As Double = (T1_I - T1_D) * 150
-            Dim factorC7 As Double = (C7_I - C7_D) * 150
-            Dim factorC6 As Double = (C6_I - C6_D) * 150
-            Dim factorC5 As Double = (C5_I - C5_D) * 150
-            Dim factorC4 As Double = (C4_I - C4_D) * 150
-            Dim factorC3 As Double = (C3_I - C3_D) * 150
-            Dim factorC2 As Double = (C2_I - C2_D) * 150
-            Dim factorC1 As Double = (C1_I - C1_D) * 150
-            Dim factorAtlas As Double = (Atlas_I - Atlas_D) * 150
+            ' The left-minus-right difference is scaled by grafPropCervicalLineas, 150 px per unit,
+            ' and a positive result moves the point left of the centre line. For example, T1_I 0.3
+            ' and T1_D 0.1 give 30, so the point sits at x = 240.
+            Dim factorT1 As Double = (T1_I - T1_D) * grafPropCervicalLineas
+            Dim factorC7 As Double = (C7_I - C7_D) * grafPropCervicalLineas
+            Dim factorC6 As Double = (C6_I - C6_D) * grafPropCervicalLineas
+            Dim factorC5 As Double = (C5_I - C5_D) * grafPropCervicalLineas
+            Dim factorC4 As Double = (C4_I - C4_D) * grafPropCervicalLineas
+            Dim factorC3 As Double = (C3_I - C3_D) * grafPropCervicalLineas
+            Dim factorC2 As Double = (C2_I - C2_D) * grafPropCervicalLineas
+            Dim factorC1 As Double = (C1_I - C1_D) * grafPropCervicalLineas
+            Dim factorAtlas As Double = (Atlas_I - Atlas_D) * grafPropCervicalLineas
 
             ' 270 must match the blue centre line drawn below, or the difference curve no longer
             ' starts on the zero axis.
@@ -94,7 +94,7 @@ Partial Module modFunctions
 
 
             ' The raw left readings are drawn unscaled around x = 70, one pixel per unit, so these
-            ' curves do not use the 150 multiplier.
+            ' curves do not use grafPropCervicalLineas.
             pen = New Pen(Color.SkyBlue, 1)
             offset = 70
 

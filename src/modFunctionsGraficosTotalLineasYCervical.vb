@@ -37,39 +37,39 @@ Partial Module modFunctions
         ' raises for NaN or out-of-range readings, so callers must handle a missing image.
         Try
             'factores de escala mm/pixel
-            Const factorLumbar As Double = 150
-            ' Left minus right, times 150, gives the pixel offset of the difference curve. The
-            ' curve is drawn at 249 minus this value, so a larger left reading moves it left. For
-            ' example, 1.5 - 1.1 = 0.4 gives 60 px and x = 189, which falls on a white guide line.
-            Dim i1_s As Double = (S1_I - S1_D) * factorLumbar
-            Dim i_l5 As Double = (L5_I - L5_D) * factorLumbar
-            Dim i_l4 As Double = (L4_I - L4_D) * factorLumbar
-            Dim i_l3 As Double = (L3_I - L3_D) * factorLumbar
-            Dim i_l2 As Double = (L2_I - L2_D) * factorLumbar
-            Dim i_l1 As Double = (L1_I - L1_D) * factorLumbar
+            ' Left minus right, times grafPropTotalLineas (150), gives the pixel offset of the
+            ' difference curve. The curve is drawn at 249 minus this value, so a larger left
+            ' reading moves it left. For example, 1.5 - 1.1 = 0.4 gives 60 px and x = 189, which
+            ' falls on a white guide line.
+            Dim i1_s As Double = (S1_I - S1_D) * grafPropTotalLineas
+            Dim i_l5 As Double = (L5_I - L5_D) * grafPropTotalLineas
+            Dim i_l4 As Double = (L4_I - L4_D) * grafPropTotalLineas
+            Dim i_l3 As Double = (L3_I - L3_D) * grafPropTotalLineas
+            Dim i_l2 As Double = (L2_I - L2_D) * grafPropTotalLineas
+            Dim i_l1 As Double = (L1_I - L1_D) * grafPropTotalLineas
 
-            Dim i_t12 As Double = (T12_I - T12_D) * factorLumbar
-            Dim i_t11 As Double = (T11_I - T11_D) * factorLumbar
-            Dim i_t10 As Double = (T10_I - T10_D) * factorLumbar
-            Dim i_t9 As Double = (T9_I - T9_D) * factorLumbar
-            Dim i_t8 As Double = (T8_I - T8_D) * factorLumbar
-            Dim i_t7 As Double = (T7_I - T7_D) * factorLumbar
-            Dim i_t6 As Double = (T6_I - T6_D) * factorLumbar
-            Dim i_t5 As Double = (T5_I - T5_D) * factorLumbar
-            Dim i_t4 As Double = (T4_I - T4_D) * factorLumbar
-            Dim i_t3 As Double = (T3_I - T3_D) * factorLumbar
-            Dim i_t2 As Double = (T2_I - T2_D) * factorLumbar
-            Dim i_t1 As Double = (T1_I - T1_D) * factorLumbar
+            Dim i_t12 As Double = (T12_I - T12_D) * grafPropTotalLineas
+            Dim i_t11 As Double = (T11_I - T11_D) * grafPropTotalLineas
+            Dim i_t10 As Double = (T10_I - T10_D) * grafPropTotalLineas
+            Dim i_t9 As Double = (T9_I - T9_D) * grafPropTotalLineas
+            Dim i_t8 As Double = (T8_I - T8_D) * grafPropTotalLineas
+            Dim i_t7 As Double = (T7_I - T7_D) * grafPropTotalLineas
+            Dim i_t6 As Double = (T6_I - T6_D) * grafPropTotalLineas
+            Dim i_t5 As Double = (T5_I - T5_D) * grafPropTotalLineas
+            Dim i_t4 As Double = (T4_I - T4_D) * grafPropTotalLineas
+            Dim i_t3 As Double = (T3_I - T3_D) * grafPropTotalLineas
+            Dim i_t2 As Double = (T2_I - T2_D) * grafPropTotalLineas
+            Dim i_t1 As Double = (T1_I - T1_D) * grafPropTotalLineas
 
-            Dim i_c7 As Double = (C7_I - C7_D) * factorLumbar
-            Dim i_c6 As Double = (C6_I - C6_D) * factorLumbar
-            Dim i_c5 As Double = (C5_I - C5_D) * factorLumbar
-            Dim i_c4 As Double = (C4_I - C4_D) * factorLumbar
-            Dim i_c3 As Double = (C3_I - C3_D) * factorLumbar
-            Dim i_c2 As Double = (C2_I - C2_D) * factorLumbar
-            Dim i_c1 As Double = (C1_I - C1_D) * factorLumbar
+            Dim i_c7 As Double = (C7_I - C7_D) * grafPropTotalLineas
+            Dim i_c6 As Double = (C6_I - C6_D) * grafPropTotalLineas
+            Dim i_c5 As Double = (C5_I - C5_D) * grafPropTotalLineas
+            Dim i_c4 As Double = (C4_I - C4_D) * grafPropTotalLineas
+            Dim i_c3 As Double = (C3_I - C3_D) * grafPropTotalLineas
+            Dim i_c2 As Double = (C2_I - C2_D) * grafPropTotalLineas
+            Dim i_c1 As Double = (C1_I - C1_D) * grafPropTotalLineas
 
-            Dim i_atl As Double = (Atlas_I - Atlas_D) * factorLumbar
+            Dim i_atl As Double = (Atlas_I - Atlas_D) * grafPropTotalLineas
 
             'cargamos el grafico que va a ser el fondo
             Dim imagen As Bitmap
