@@ -330,7 +330,7 @@ Partial Module modFunctions
         "`Observaciones` TEXT DEFAULT NULL, " & vbCrLf &
         "`NoAsiste` INT(11) NOT NULL); "
 
-    Public Function procesarLecturas(ByVal meTag As String) As Boolean
+    Public Function procesarLecturas(ByVal tipoEscaneo As String) As Boolean
         Try
             Dim contador As Integer = 0
             Dim i As Integer
@@ -344,7 +344,7 @@ Partial Module modFunctions
 
             ' Minimum valid pairs per scan type are 100 for total, 70 for cervical and 80 for
             ' lumbar. Any other tag has no minimum.
-            Select Case meTag
+            Select Case tipoEscaneo
                 Case "total"
                     If contador < 100 Then
                         Return False

@@ -7,7 +7,7 @@ Partial Module modFunctions
     Function dibujarLecturasCervical_1(ByVal T1 As Double, ByVal C7 As Double, ByVal C6 As Double, ByVal C5 As Double, ByVal C4 As Double, ByVal C3 As Double, ByVal C2 As Double, ByVal C1 As Double, ByVal Atlas As Double,
                                          ByVal T1_I As Double, ByVal T1_D As Double, ByVal C7_I As Double, ByVal C7_D As Double, ByVal C6_I As Double, ByVal C6_D As Double, ByVal C5_I As Double, ByVal C5_D As Double, ByVal C4_I As Double, ByVal C4_D As Double, ByVal C3_I As Double, ByVal C3_D As Double, ByVal C2_I As Double, ByVal C2_D As Double, ByVal C1_I As Double, ByVal C1_D As Double, ByVal Atlas_I As Double, ByVal Atlas_D As Double, ByVal fondoBlanco As Boolean) As Image
 
-        Dim deviationValue As Double
+        Dim valorT1 As Double
         Dim valorC7 As Double
         Dim valorC6 As Double
         Dim valorC5 As Double
@@ -19,7 +19,7 @@ Partial Module modFunctions
         Try
 
             '1-DESVIOTIZAR VALORES
-            deviationValue = T1 * grafPropCervical
+            valorT1 = T1 * grafPropCervical
             valorC7 = C7 * grafPropCervical
             valorC6 = C6 * grafPropCervical
             valorC5 = C5 * grafPropCervical
@@ -29,7 +29,7 @@ Partial Module modFunctions
             valorC1 = C1 * grafPropCervical
 
             '2-APLICAR FACTOR CORRECTOR
-            saturacionDiferenciaCervical(deviationValue)
+            saturacionDiferenciaCervical(valorT1)
             ' Each row keeps the value returned by saturacionDiferenciaCervical, and only that
             ' returned value reaches the drawing code.
             valorC7 = saturacionDiferenciaCervical(valorC7)
@@ -66,16 +66,16 @@ Partial Module modFunctions
             'DECLARACIONES
             Dim fuente As New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
             Dim brocha As New SolidBrush(Color.GreenYellow)
-            Dim brochaAzul As New SolidBrush(Color.Yellow)
+            Dim brochaDatos As New SolidBrush(Color.Yellow)
             Dim b As Bitmap
             ' The background choice also sets the side value colour: yellow on the dark image and
             ' black on the white one, so the numbers stay readable.
             If Not fondoBlanco Then
                 b = New Bitmap(My.Resources.cervical) ''CREA OBJETO BITMAP, BASADO EN UNA IMAGEN
-                brochaAzul = New SolidBrush(Color.Yellow)
+                brochaDatos = New SolidBrush(Color.Yellow)
             Else
                 b = New Bitmap(My.Resources.cervical_fondo_blanco) ''CREA OBJETO BITMAP, BASADO EN UNA IMAGEN
-                brochaAzul = New SolidBrush(Color.Black)
+                brochaDatos = New SolidBrush(Color.Black)
             End If
             Dim g As Graphics
             Dim pluma As New Pen(brocha, 12)
@@ -94,8 +94,8 @@ Partial Module modFunctions
             g.DrawString("C7", fuente, brocha, 310, 350)
             ' Side values are rounded to two decimals and turned into text by Visual Basic's
             ' implicit conversion, which uses the current culture's decimal separator.
-            g.DrawString(Math.Round(C7_I, 2), fuente, brochaAzul, 10, 350)
-            g.DrawString(Math.Round(C7_D, 2), fuente, brochaAzul, 480, 350)
+            g.DrawString(Math.Round(C7_I, 2), fuente, brochaDatos, 10, 350)
+            g.DrawString(Math.Round(C7_D, 2), fuente, brochaDatos, 480, 350)
 
             'PROGRAMACION DE GRAFICAS
             brocha = New SolidBrush(obtenerColor(C7)) : pluma = New Pen(brocha, 10)      'coloca en brocha y pluma la referencia de color del dato
@@ -125,8 +125,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C6", fuente, brocha, 200, 310)
             g.DrawString("C6", fuente, brocha, 310, 310)
-            g.DrawString(Math.Round(C6_I, 2), fuente, brochaAzul, 10, 310)
-            g.DrawString(Math.Round(C6_D, 2), fuente, brochaAzul, 480, 310)
+            g.DrawString(Math.Round(C6_I, 2), fuente, brochaDatos, 10, 310)
+            g.DrawString(Math.Round(C6_D, 2), fuente, brochaDatos, 480, 310)
 
             'PROGRAMACION DE GRAFICAS
             brocha = New SolidBrush(obtenerColor(C6)) : pluma = New Pen(brocha, 10)      'coloca en brocha y pluma la referencia de color del dato
@@ -151,8 +151,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C5", fuente, brocha, 200, 270)
             g.DrawString("C5", fuente, brocha, 310, 270)
-            g.DrawString(Math.Round(C5_I, 2), fuente, brochaAzul, 10, 270)
-            g.DrawString(Math.Round(C5_D, 2), fuente, brochaAzul, 480, 270)
+            g.DrawString(Math.Round(C5_I, 2), fuente, brochaDatos, 10, 270)
+            g.DrawString(Math.Round(C5_D, 2), fuente, brochaDatos, 480, 270)
 
 
             'PROGRAMACION DE GRAFICAS
@@ -178,8 +178,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C4", fuente, brocha, 200, 222)
             g.DrawString("C4", fuente, brocha, 310, 222)
-            g.DrawString(Math.Round(C4_I, 2), fuente, brochaAzul, 10, 222)
-            g.DrawString(Math.Round(C4_D, 2), fuente, brochaAzul, 480, 222)
+            g.DrawString(Math.Round(C4_I, 2), fuente, brochaDatos, 10, 222)
+            g.DrawString(Math.Round(C4_D, 2), fuente, brochaDatos, 480, 222)
 
 
             'PROGRAMACION DE GRAFICAS
@@ -207,8 +207,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C3", fuente, brocha, 200, 177)
             g.DrawString("C3", fuente, brocha, 310, 177)
-            g.DrawString(Math.Round(C3_I, 2), fuente, brochaAzul, 10, 177)
-            g.DrawString(Math.Round(C3_D, 2), fuente, brochaAzul, 480, 177)
+            g.DrawString(Math.Round(C3_I, 2), fuente, brochaDatos, 10, 177)
+            g.DrawString(Math.Round(C3_D, 2), fuente, brochaDatos, 480, 177)
 
 
             'PROGRAMACION DE GRAFICAS
@@ -234,8 +234,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C2", fuente, brocha, 200, 130)
             g.DrawString("C2", fuente, brocha, 310, 130)
-            g.DrawString(Math.Round(C2_I, 2), fuente, brochaAzul, 10, 130)
-            g.DrawString(Math.Round(C2_D, 2), fuente, brochaAzul, 480, 130)
+            g.DrawString(Math.Round(C2_I, 2), fuente, brochaDatos, 10, 130)
+            g.DrawString(Math.Round(C2_D, 2), fuente, brochaDatos, 480, 130)
 
 
             'PROGRAMACION DE GRAFICAS
@@ -261,8 +261,8 @@ Partial Module modFunctions
             End If
             g.DrawString("C1", fuente, brocha, 200, 87)
             g.DrawString("C1", fuente, brocha, 310, 87)
-            g.DrawString(Math.Round(C1_I, 2), fuente, brochaAzul, 10, 87)
-            g.DrawString(Math.Round(C1_D, 2), fuente, brochaAzul, 480, 87)
+            g.DrawString(Math.Round(C1_I, 2), fuente, brochaDatos, 10, 87)
+            g.DrawString(Math.Round(C1_D, 2), fuente, brochaDatos, 480, 87)
 
 
             'PROGRAMACION DE GRAFICAS

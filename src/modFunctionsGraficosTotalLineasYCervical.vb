@@ -41,7 +41,7 @@ Partial Module modFunctions
             ' difference curve. The curve is drawn at 249 minus this value, so a larger left
             ' reading moves it left. For example, 1.5 - 1.1 = 0.4 gives 60 px and x = 189, which
             ' falls on a white guide line.
-            Dim i1_s As Double = (S1_I - S1_D) * grafPropTotalLineas
+            Dim i_s1 As Double = (S1_I - S1_D) * grafPropTotalLineas
             Dim i_l5 As Double = (L5_I - L5_D) * grafPropTotalLineas
             Dim i_l4 As Double = (L4_I - L4_D) * grafPropTotalLineas
             Dim i_l3 As Double = (L3_I - L3_D) * grafPropTotalLineas
@@ -192,8 +192,8 @@ Partial Module modFunctions
             Dim x As Integer = 249
 
             ''LINEAS
-            Dim p As Point() = New Point() {New Point(x - Convert.ToInt32(i1_s), 1000),
-                                            New Point(x - Convert.ToInt32(i1_s), 600),
+            Dim p As Point() = New Point() {New Point(x - Convert.ToInt32(i_s1), 1000),
+                                            New Point(x - Convert.ToInt32(i_s1), 600),
                                             New Point(x - Convert.ToInt32(i_l5), 560),
                                             New Point(x - Convert.ToInt32(i_l4), 520),
                                             New Point(x - Convert.ToInt32(i_l3), 480),

@@ -20,7 +20,7 @@ Partial Module modFunctions
             Dim brPen As SolidBrush
             Dim gPen As Pen
             Dim fontCaption As System.Drawing.Font
-            Dim brBlanco As SolidBrush
+            Dim brCaption As SolidBrush
             Dim brAmarillo As SolidBrush
             Dim E_S1 As Double
             Dim E_L5 As Double
@@ -53,7 +53,7 @@ Partial Module modFunctions
             If E_L2 < 4 And E_L2 > -4 Then E_L2 = 4
             If E_L1 < 4 And E_L1 > -4 Then E_L1 = 4
             fontCaption = New System.Drawing.Font("Microsoft Sans Serif", 22, System.Drawing.FontStyle.Bold)
-            brBlanco = New SolidBrush(Color.White)
+            brCaption = New SolidBrush(Color.White)
             brAmarillo = New SolidBrush(Color.Yellow)
             ' brAmarillo prints the numeric readings: yellow on the dark image, black on the white
             ' one.
@@ -65,22 +65,22 @@ Partial Module modFunctions
                 brAmarillo = New SolidBrush(Color.Black)
             End If
 
-            gPen = New Pen(brBlanco, 20)
+            gPen = New Pen(brCaption, 20)
             grpRight = Graphics.FromImage(bmpRight)
 
-            ' Despite its name, brBlanco holds the vertebra caption colour, yellow or black, not
-            ' white.
+            ' brCaption holds the vertebra caption colour, yellow or black. Its first value, white,
+            ' served only the placeholder pen above.
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
 
             'S1
-            grpRight.DrawString("S1", fontCaption, brBlanco, 350, 515)
+            grpRight.DrawString("S1", fontCaption, brCaption, 350, 515)
             ' Each label is drawn twice, at 350 and 440, either side of the 320..500 centre gap
             ' where bars begin.
-            grpRight.DrawString("S1", fontCaption, brBlanco, 440, 515)
+            grpRight.DrawString("S1", fontCaption, brCaption, 440, 515)
             ' The rounded Double is turned into text under the current culture, so the decimal
             ' separator follows the machine's locale.
             grpRight.DrawString(Math.Round(S1_I, 2), fontCaption, brAmarillo, 56, 515)
@@ -111,14 +111,14 @@ Partial Module modFunctions
 
             'L5
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
             ' The rows run upwards from S1 (y=515) to L1 (y=137); each bar sits 4 px below its
             ' text row.
-            grpRight.DrawString("L5", fontCaption, brBlanco, 350, 445)
-            grpRight.DrawString("L5", fontCaption, brBlanco, 440, 445)
+            grpRight.DrawString("L5", fontCaption, brCaption, 350, 445)
+            grpRight.DrawString("L5", fontCaption, brCaption, 440, 445)
             grpRight.DrawString(Math.Round(L5_I, 2), fontCaption, brAmarillo, 56, 445)
             grpRight.DrawString(Math.Round(L5_D, 2), fontCaption, brAmarillo, 706, 445)
 
@@ -141,12 +141,12 @@ Partial Module modFunctions
 
             'L4
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
-            grpRight.DrawString("L4", fontCaption, brBlanco, 350, 380)
-            grpRight.DrawString("L4", fontCaption, brBlanco, 440, 380)
+            grpRight.DrawString("L4", fontCaption, brCaption, 350, 380)
+            grpRight.DrawString("L4", fontCaption, brCaption, 440, 380)
             grpRight.DrawString(Math.Round(L4_I, 2), fontCaption, brAmarillo, 56, 380)
             grpRight.DrawString(Math.Round(L4_D, 2), fontCaption, brAmarillo, 706, 380)
 
@@ -169,12 +169,12 @@ Partial Module modFunctions
 
             'L3
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
-            grpRight.DrawString("L3", fontCaption, brBlanco, 350, 300)
-            grpRight.DrawString("L3", fontCaption, brBlanco, 440, 300)
+            grpRight.DrawString("L3", fontCaption, brCaption, 350, 300)
+            grpRight.DrawString("L3", fontCaption, brCaption, 440, 300)
             grpRight.DrawString(Math.Round(L3_I, 2), fontCaption, brAmarillo, 56, 300)
             grpRight.DrawString(Math.Round(L3_D, 2), fontCaption, brAmarillo, 706, 300)
 
@@ -197,12 +197,12 @@ Partial Module modFunctions
 
             'L2
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
-            grpRight.DrawString("L2", fontCaption, brBlanco, 350, 221)
-            grpRight.DrawString("L2", fontCaption, brBlanco, 440, 221)
+            grpRight.DrawString("L2", fontCaption, brCaption, 350, 221)
+            grpRight.DrawString("L2", fontCaption, brCaption, 440, 221)
             grpRight.DrawString(Math.Round(L2_I, 2), fontCaption, brAmarillo, 56, 221)
             grpRight.DrawString(Math.Round(L2_D, 2), fontCaption, brAmarillo, 706, 221)
 
@@ -225,12 +225,12 @@ Partial Module modFunctions
 
             'L1
             If fondoBlanco = False Then
-                brBlanco = New SolidBrush(Color.Yellow)
+                brCaption = New SolidBrush(Color.Yellow)
             Else
-                brBlanco = New SolidBrush(Color.Black)
+                brCaption = New SolidBrush(Color.Black)
             End If
-            grpRight.DrawString("L1", fontCaption, brBlanco, 350, 137)
-            grpRight.DrawString("L1", fontCaption, brBlanco, 440, 137)
+            grpRight.DrawString("L1", fontCaption, brCaption, 350, 137)
+            grpRight.DrawString("L1", fontCaption, brCaption, 440, 137)
             grpRight.DrawString(Math.Round(L1_I, 2), fontCaption, brAmarillo, 56, 137)
             grpRight.DrawString(Math.Round(L1_D, 2), fontCaption, brAmarillo, 706, 137)
 
