@@ -56,11 +56,8 @@ Partial Module modFunctions
             Dim rectangulo As Rectangle
             Dim b As Bitmap
             Dim g As Graphics
-            Dim restric(2) As Double
-            Dim valor, EnInt As Double
+            Dim valor As Double
             Dim lector(25) As Double
-            Dim lectnum(6) As Double
-            Dim lettnum(6) As Double
 
             ' The whole-back canvas is 473 x 518. The other views use 387 x 467.
             rectangulo = New Rectangle(0, 0, 473, 518)
@@ -191,11 +188,8 @@ Partial Module modFunctions
             Dim b As Bitmap
             Dim g As Graphics
 
-            Dim restric(2) As Double
-            Dim valor, EnInt As Double
+            Dim valor As Double
             Dim lector(25) As Double
-            Dim lectnum(6) As Double
-            Dim lettnum(6) As Double
             rectangulo = New Rectangle(0, 0, 387, 467)
             b = New Bitmap(rectangulo.Width, rectangulo.Height)
             g = Graphics.FromImage(b)
@@ -334,10 +328,7 @@ Partial Module modFunctions
             Dim rectangulo As Rectangle
             Dim b As Bitmap
             Dim g As Graphics
-            Dim restric(2) As Double
-            Dim valor, EnInt As Double
-            Dim lectotal(25) As Double
-            Dim lectnum(6) As Double
+            Dim valor As Double
             Dim lector(6) As Double
 
             rectangulo = New Rectangle(0, 0, 387, 467)
@@ -413,7 +404,7 @@ Partial Module modFunctions
             Dim b As Bitmap
             Dim g As Graphics
 
-            Dim valor, EnInt As Double
+            Dim valor As Double
             Dim lector(7) As Double
             rectangulo = New Rectangle(0, 0, 387, 467)
             b = New Bitmap(rectangulo.Width, rectangulo.Height)
@@ -490,12 +481,9 @@ Partial Module modFunctions
             Dim rectangulo As Rectangle
             Dim b As Bitmap
             Dim g As Graphics
-            Dim restric(2) As Double
-            Dim valor, EnInt As Double
-            Dim lectotal(25) As Double
+            Dim valor As Double
 
             Dim lector(6) As Double
-            Dim lettnum(6) As Double
             rectangulo = New Rectangle(0, 0, 387, 467)
             b = New Bitmap(rectangulo.Width, rectangulo.Height)
             g = Graphics.FromImage(b)
@@ -564,7 +552,7 @@ Partial Module modFunctions
             Dim b As Bitmap
             Dim g As Graphics
 
-            Dim valor, EnInt As Double
+            Dim valor As Double
 
             rectangulo = New Rectangle(0, 0, 387, 467)
             b = New Bitmap(rectangulo.Width, rectangulo.Height)
