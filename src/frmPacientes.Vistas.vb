@@ -325,10 +325,10 @@ Partial Public Class frmPacientes
     ''' </summary>
     Private Function dibujarParaNervio(idOrden As Integer, tipoGrafico As String, graficoLineas As Integer, fondoBlanco As Boolean) As Image
         If tipoGrafico = "total" Then
-            Return dibujarasistemanerviosoTotal_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden), T12(idOrden), T11(idOrden), T10(idOrden), T9(idOrden), T8(idOrden), T7(idOrden),
+            Return dibujarsistemanerviosoTotal_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden), T12(idOrden), T11(idOrden), T10(idOrden), T9(idOrden), T8(idOrden), T7(idOrden),
                                                   T6(idOrden), T5(idOrden), T4(idOrden), T3(idOrden), T2(idOrden), T1(idOrden), C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
         ElseIf tipoGrafico = "cervical" Then
-            Return dibujarasistemanerviosoCervical_1(C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
+            Return dibujarsistemanerviosoCervical_1(C7(idOrden), C6(idOrden), C5(idOrden), C4(idOrden), C3(idOrden), C2(idOrden), C1(idOrden))
         ElseIf tipoGrafico = "lumbar" Then
             Return dibujarsistemanerviosoLumbar_1(S1(idOrden), L5(idOrden), L4(idOrden), L3(idOrden), L2(idOrden), L1(idOrden))
         Else

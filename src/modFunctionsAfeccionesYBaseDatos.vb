@@ -180,7 +180,7 @@ Partial Module modFunctions
     ''' the origin. Each marked vertebra gets its own spine and nerve overlay on top of the base
     ''' images. Any exception returns Nothing.
     ''' </summary>
-    Function dibujarasistemanerviosoTotal_1(ByVal S1 As Double, ByVal L5 As Double, ByVal L4 As Double, ByVal L3 As Double, ByVal L2 As Double, ByVal L1 As Double,
+    Function dibujarsistemanerviosoTotal_1(ByVal S1 As Double, ByVal L5 As Double, ByVal L4 As Double, ByVal L3 As Double, ByVal L2 As Double, ByVal L1 As Double,
     ByVal T12 As Double, ByVal T11 As Double, ByVal T10 As Double, ByVal T9 As Double, ByVal T8 As Double, ByVal T7 As Double, ByVal T6 As Double, ByVal T5 As Double, ByVal T4 As Double, ByVal T3 As Double, ByVal T2 As Double, ByVal T1 As Double,
     ByVal C7 As Double, ByVal C6 As Double, ByVal C5 As Double, ByVal C4 As Double, ByVal C3 As Double, ByVal C2 As Double, ByVal C1 As Double) As Image
         Try
@@ -311,10 +311,10 @@ Partial Module modFunctions
                 bNerves(n).Dispose()
             Next
 
-            dibujarasistemanerviosoTotal_1 = b
+            dibujarsistemanerviosoTotal_1 = b
 
         Catch ex As Exception
-            dibujarasistemanerviosoTotal_1 = Nothing
+            dibujarsistemanerviosoTotal_1 = Nothing
         End Try
     End Function
 
@@ -397,7 +397,7 @@ Partial Module modFunctions
     ''' Draws the neck nerve view with the same layout as the whole-spine one. Slot 8 holds the base
     ''' spine and nerve images.
     ''' </summary>
-    Function dibujarasistemanerviosoCervical_1(ByVal C7 As Double, ByVal C6 As Double, ByVal C5 As Double, ByVal C4 As Double, ByVal C3 As Double, ByVal C2 As Double, ByVal C1 As Double) As Image
+    Function dibujarsistemanerviosoCervical_1(ByVal C7 As Double, ByVal C6 As Double, ByVal C5 As Double, ByVal C4 As Double, ByVal C3 As Double, ByVal C2 As Double, ByVal C1 As Double) As Image
         Try
 
             Dim rectangulo As Rectangle
@@ -463,10 +463,10 @@ Partial Module modFunctions
 
             Next
 
-            dibujarasistemanerviosoCervical_1 = b
+            dibujarsistemanerviosoCervical_1 = b
 
         Catch ex As Exception
-            dibujarasistemanerviosoCervical_1 = Nothing
+            dibujarsistemanerviosoCervical_1 = Nothing
         End Try
     End Function
 
