@@ -278,7 +278,7 @@ Partial Class frmPacientes
         Me.mnuConfigurarPuerto = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuInstalarDriver = New System.Windows.Forms.ToolStripMenuItem()
-        Me.InstalarCystalReportsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InstalarCrystalReportsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
         Me.CompilacionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ActivarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -2663,7 +2663,7 @@ Partial Class frmPacientes
         '
         'mnuTools
         '
-        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCystalReportsToolStripMenuItem})
+        Me.mnuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuImportDataBase, Me.ToolStripMenuItem8, Me.BackUpBaseDeDatosToolStripMenuItem, Me.RestaurarBaseDeDatosToolStripMenuItem, Me.ToolStripMenuItem6, Me.mnuElegirIdioma, Me.ToolStripMenuItem7, Me.mnuConfigurarPuerto, Me.ToolStripSeparator4, Me.mnuInstalarDriver, Me.InstalarCrystalReportsToolStripMenuItem})
         Me.mnuTools.Name = "mnuTools"
         Me.mnuTools.Text = "Herramientas"
         '
@@ -2714,10 +2714,10 @@ Partial Class frmPacientes
         Me.mnuInstalarDriver.Name = "mnuInstalarDriver"
         Me.mnuInstalarDriver.Text = "Instalar driver del scanner"
         '
-        'InstalarCystalReportsToolStripMenuItem
+        'InstalarCrystalReportsToolStripMenuItem
         '
-        Me.InstalarCystalReportsToolStripMenuItem.Name = "InstalarCystalReportsToolStripMenuItem"
-        Me.InstalarCystalReportsToolStripMenuItem.Text = "Instalar Crystal Reports"
+        Me.InstalarCrystalReportsToolStripMenuItem.Name = "InstalarCrystalReportsToolStripMenuItem"
+        Me.InstalarCrystalReportsToolStripMenuItem.Text = "Instalar Crystal Reports"
         '
         'ToolStripMenuItem10
         '

@@ -294,8 +294,8 @@ Partial Public Class frmPacientes
         frm.ShowDialog()
     End Sub
 
-    Private Sub InstalarCystalReportsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstalarCystalReportsToolStripMenuItem.Click
-        instalarcystalr()
+    Private Sub InstalarCrystalReportsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InstalarCrystalReportsToolStripMenuItem.Click
+        instalarCrystalReports()
     End Sub
 
     ''' <summary>

@@ -71,7 +71,7 @@ Partial Public Class frmPacientes
     Friend WithEvents PicPost6_a As System.Windows.Forms.PictureBox
     Friend WithEvents Pic_Organos As System.Windows.Forms.PictureBox
     Friend WithEvents Pic_Nervioso As System.Windows.Forms.PictureBox
-    Friend WithEvents InstalarCystalReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InstalarCrystalReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' At class level Dim makes stringReturn Private; idPaciente, the patient on screen, is Friend

@@ -403,7 +403,7 @@ Partial Module modFunctions
         proceso.WaitForExit()
     End Sub
 
-    Public Sub instalarcystalr()
+    Public Sub instalarCrystalReports()
         Dim ruta As String = Application.StartupPath
         Dim proceso As New Process()
         proceso.StartInfo.FileName = ruta & "\CRRedist2008_x86.msi"
@@ -437,7 +437,7 @@ Partial Module modFunctions
                 ' cannot be started throws, reaches the catch below, and ends the application.
                 If Convert.ToInt32(primeraVez) = 1 Then
                     instalarDriversEscaner()
-                    instalarcystalr()
+                    instalarCrystalReports()
                     Dim frm As New frmIdioma()
                     frm.Text = My.Resources.Recurso.Iniciando_aplicacion_por_primera_vez
                     If frm.ShowDialog() <> DialogResult.OK Then

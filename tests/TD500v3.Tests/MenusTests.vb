@@ -134,7 +134,7 @@ Public Class MenusTests
             Dim consola = dup(1)
             dup2(archivo.SafeFileHandle.DangerousGetHandle().ToInt32(), 1)
             Try
-                f.InstalarCystalReportsToolStripMenuItem.PerformClick()
+                f.InstalarCrystalReportsToolStripMenuItem.PerformClick()
             Finally
                 dup2(consola, 1)
                 File.Delete(instalador)
