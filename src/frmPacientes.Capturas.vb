@@ -357,7 +357,7 @@ Partial Public Class frmPacientes
             .nombrePaciente = lblPacienteSeleccionado.Text
             ' Only the initial lines state and tipoLectura depend on which box was clicked. The
             ' images are the same for pre and post clicks.
-            .chkLineas.Checked = checkLienas_Pre1
+            .chkLineas.Checked = checkLineas_Pre1
             ' Slot 0 is session 1 pre. The third argument is 0 for the bar variant and 1 for the
             ' line variant.
             .picPre1.Image = dibujarParaVistaPrevia(0, cmdAddPre1.Tag, 0)
@@ -377,7 +377,7 @@ Partial Public Class frmPacientes
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(1, cmdAddPost1.Tag, 1, True)
             ' Runs after all eight images are assigned, so the form has every variant available
             ' when it chooses what to display.
-            .visualizarGrafico(checkLienas_Pre1)
+            .visualizarGrafico(checkLineas_Pre1)
             .lblHoraPre1.Text = lblHoraPre1.Text
             .lblHoraPost1.Text = lblHoraPost1.Text
             ' Shown without blocking, so each click opens a separate enlarged window.
@@ -401,7 +401,7 @@ Partial Public Class frmPacientes
             End If
             .tipoLectura = cmdAddPost1.Tag
             .nombrePaciente = lblPacienteSeleccionado.Text
-            .chkLineas.Checked = checkLienas_Post1
+            .chkLineas.Checked = checkLineas_Post1
             .picPre1.Image = dibujarParaVistaPrevia(0, cmdAddPre1.Tag, 0)
             .picPost1.Image = dibujarParaVistaPrevia(1, cmdAddPost1.Tag, 0)
 
@@ -412,7 +412,7 @@ Partial Public Class frmPacientes
             .picPost1_Fondo_Blanco.Image = dibujarParaVistaPrevia(1, cmdAddPost1.Tag, 0, True)
             .picPre1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(0, cmdAddPre1.Tag, 1, True)
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(1, cmdAddPost1.Tag, 1, True)
-            .visualizarGrafico(checkLienas_Post1)
+            .visualizarGrafico(checkLineas_Post1)
             .lblHoraPre1.Text = lblHoraPre1.Text
             .lblHoraPost1.Text = lblHoraPost1.Text
             .Show()
@@ -434,7 +434,7 @@ Partial Public Class frmPacientes
             End If
             .tipoLectura = cmdAddPre2.Tag
             .nombrePaciente = lblPacienteSeleccionado.Text
-            .chkLineas.Checked = checkLienas_Pre2
+            .chkLineas.Checked = checkLineas_Pre2
             .picPre1.Image = dibujarParaVistaPrevia(2, cmdAddPre2.Tag, 0)
             .picPost1.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 0)
 
@@ -444,7 +444,7 @@ Partial Public Class frmPacientes
             .picPost1_Fondo_Blanco.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 0, True)
             .picPre1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(2, cmdAddPre2.Tag, 1, True)
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 1, True)
-            .visualizarGrafico(checkLienas_Pre2)
+            .visualizarGrafico(checkLineas_Pre2)
             .lblHoraPre1.Text = lblHoraPre2.Text
             .lblHoraPost1.Text = lblHoraPost2.Text
             .Show()
@@ -466,7 +466,7 @@ Partial Public Class frmPacientes
             End If
             .tipoLectura = cmdAddPost2.Tag
             .nombrePaciente = lblPacienteSeleccionado.Text
-            .chkLineas.Checked = checkLienas_Post2
+            .chkLineas.Checked = checkLineas_Post2
 
             .picPre1.Image = dibujarParaVistaPrevia(2, cmdAddPre2.Tag, 0)
             .picPost1.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 0)
@@ -478,7 +478,7 @@ Partial Public Class frmPacientes
             .picPost1_Fondo_Blanco.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 0, True)
             .picPre1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(2, cmdAddPre2.Tag, 1, True)
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(3, cmdAddPost2.Tag, 1, True)
-            .visualizarGrafico(checkLienas_Post2)
+            .visualizarGrafico(checkLineas_Post2)
             .lblHoraPre1.Text = lblHoraPre2.Text
             .lblHoraPost1.Text = lblHoraPost2.Text
             .Show()
@@ -499,7 +499,7 @@ Partial Public Class frmPacientes
             End If
             .tipoLectura = cmdAddPre3.Tag
             .nombrePaciente = lblPacienteSeleccionado.Text
-            .chkLineas.Checked = checkLienas_Pre3
+            .chkLineas.Checked = checkLineas_Pre3
             .picPre1.Image = dibujarParaVistaPrevia(4, cmdAddPre3.Tag, 0)
             .picPost1.Image = dibujarParaVistaPrevia(5, cmdAddPost3.Tag, 0)
 
@@ -510,7 +510,7 @@ Partial Public Class frmPacientes
 
             .picPre1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(4, cmdAddPre3.Tag, 1, True)
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(5, cmdAddPost3.Tag, 1, True)
-            .visualizarGrafico(checkLienas_Pre3)
+            .visualizarGrafico(checkLineas_Pre3)
             .lblHoraPre1.Text = lblHoraPre3.Text
             .lblHoraPost1.Text = lblHoraPost3.Text
             .Show()
@@ -532,7 +532,7 @@ Partial Public Class frmPacientes
             End If
             .tipoLectura = cmdAddPost3.Tag
             .nombrePaciente = lblPacienteSeleccionado.Text
-            .chkLineas.Checked = checkLienas_Post3
+            .chkLineas.Checked = checkLineas_Post3
 
             .picPre1.Image = dibujarParaVistaPrevia(4, cmdAddPre3.Tag, 0)
             .picPost1.Image = dibujarParaVistaPrevia(5, cmdAddPost3.Tag, 0)
@@ -545,7 +545,7 @@ Partial Public Class frmPacientes
             .picPre1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(4, cmdAddPre3.Tag, 1, True)
             .picPost1_Lineas_Fondo_Blanco.Image = dibujarParaVistaPrevia(5, cmdAddPost3.Tag, 1, True)
 
-            .visualizarGrafico(checkLienas_Post3)
+            .visualizarGrafico(checkLineas_Post3)
             .lblHoraPre1.Text = lblHoraPre3.Text
             .lblHoraPost1.Text = lblHoraPost3.Text
             .Show()

@@ -114,7 +114,7 @@ Partial Class frmPacientes
         Me.txtLID = New System.Windows.Forms.TextBox()
         Me.lblObservacionesTratamiento = New System.Windows.Forms.Label()
         Me.txtObservacionesPaciente = New System.Windows.Forms.TextBox()
-        Me.cmdGuardarTatamiento = New System.Windows.Forms.Button()
+        Me.cmdGuardarTratamiento = New System.Windows.Forms.Button()
         Me.cmdEliminarTratamiento = New System.Windows.Forms.Button()
         Me.tabEscaneos = New System.Windows.Forms.TabPage()
         Me.panelLecturas = New System.Windows.Forms.FlowLayoutPanel()
@@ -733,7 +733,7 @@ Partial Class frmPacientes
         Me.tabTratamientos.Controls.Add(Me.GroupBox4)
         Me.tabTratamientos.Controls.Add(Me.lblObservacionesTratamiento)
         Me.tabTratamientos.Controls.Add(Me.txtObservacionesPaciente)
-        Me.tabTratamientos.Controls.Add(Me.cmdGuardarTatamiento)
+        Me.tabTratamientos.Controls.Add(Me.cmdGuardarTratamiento)
         Me.tabTratamientos.Controls.Add(Me.cmdEliminarTratamiento)
         Me.tabTratamientos.Location = New System.Drawing.Point(4, 22)
         Me.tabTratamientos.Name = "tabTratamientos"
@@ -1291,14 +1291,14 @@ Partial Class frmPacientes
         Me.txtObservacionesPaciente.Size = New System.Drawing.Size(466, 168)
         Me.txtObservacionesPaciente.TabIndex = 7
         '
-        'cmdGuardarTatamiento
+        'cmdGuardarTratamiento
         '
-        Me.cmdGuardarTatamiento.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdGuardarTatamiento.Location = New System.Drawing.Point(720, 390)
-        Me.cmdGuardarTatamiento.Name = "cmdGuardarTatamiento"
-        Me.cmdGuardarTatamiento.Size = New System.Drawing.Size(113, 30)
-        Me.cmdGuardarTatamiento.TabIndex = 8
-        Me.cmdGuardarTatamiento.Text = "Guardar"
+        Me.cmdGuardarTratamiento.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdGuardarTratamiento.Location = New System.Drawing.Point(720, 390)
+        Me.cmdGuardarTratamiento.Name = "cmdGuardarTratamiento"
+        Me.cmdGuardarTratamiento.Size = New System.Drawing.Size(113, 30)
+        Me.cmdGuardarTratamiento.TabIndex = 8
+        Me.cmdGuardarTratamiento.Text = "Guardar"
         '
         'cmdEliminarTratamiento
         '

@@ -182,50 +182,50 @@ Partial Public Class frmPacientes
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 0
                     ' Only the fossa handler stores the lines checkbox result per slot.
-                    checkLienas_Pre1 = checkLineasObtenido
+                    checkLineas_Pre1 = checkLineasObtenido
                 Else
                     i = 1
-                    checkLienas_Post1 = checkLineasObtenido
+                    checkLineas_Post1 = checkLineasObtenido
                 End If
             ElseIf numLecturaSeleccionada = 2 Then
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 2
-                    checkLienas_Pre2 = checkLineasObtenido
+                    checkLineas_Pre2 = checkLineasObtenido
                 Else
                     i = 3
-                    checkLienas_Post2 = checkLineasObtenido
+                    checkLineas_Post2 = checkLineasObtenido
                 End If
             ElseIf numLecturaSeleccionada = 3 Then
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 4
-                    checkLienas_Pre3 = checkLineasObtenido
+                    checkLineas_Pre3 = checkLineasObtenido
                 Else
                     i = 5
-                    checkLienas_Post3 = checkLineasObtenido
+                    checkLineas_Post3 = checkLineasObtenido
                 End If
             ElseIf numLecturaSeleccionada = 4 Then
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 6
-                    checkLienas_Pre4 = checkLineasObtenido
+                    checkLineas_Pre4 = checkLineasObtenido
                 Else
                     i = 7
-                    checkLienas_Post4 = checkLineasObtenido
+                    checkLineas_Post4 = checkLineasObtenido
                 End If
             ElseIf numLecturaSeleccionada = 5 Then
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 8
-                    checkLienas_Pre5 = checkLineasObtenido
+                    checkLineas_Pre5 = checkLineasObtenido
                 Else
                     i = 9
-                    checkLienas_Post5 = checkLineasObtenido
+                    checkLineas_Post5 = checkLineasObtenido
                 End If
             ElseIf numLecturaSeleccionada = 6 Then
                 If ordenLecturaSeleccionada = "pre" Then
                     i = 10
-                    checkLienas_Pre6 = checkLineasObtenido
+                    checkLineas_Pre6 = checkLineasObtenido
                 Else
                     i = 11
-                    checkLienas_Post6 = checkLineasObtenido
+                    checkLineas_Post6 = checkLineasObtenido
                 End If
             End If
 

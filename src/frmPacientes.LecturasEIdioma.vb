@@ -324,18 +324,18 @@ Partial Public Class frmPacientes
         End If
         ' These twelve counters are reset in both branches. Even when a single slot is cleared,
         ' every Pre and Post counter goes back to 0.
-        checkLienas_Pre1 = 0
-        checkLienas_Pre2 = 0
-        checkLienas_Pre3 = 0
-        checkLienas_Pre4 = 0
-        checkLienas_Pre5 = 0
-        checkLienas_Pre6 = 0
-        checkLienas_Post1 = 0
-        checkLienas_Post2 = 0
-        checkLienas_Post3 = 0
-        checkLienas_Post4 = 0
-        checkLienas_Post5 = 0
-        checkLienas_Post6 = 0
+        checkLineas_Pre1 = 0
+        checkLineas_Pre2 = 0
+        checkLineas_Pre3 = 0
+        checkLineas_Pre4 = 0
+        checkLineas_Pre5 = 0
+        checkLineas_Pre6 = 0
+        checkLineas_Post1 = 0
+        checkLineas_Post2 = 0
+        checkLineas_Post3 = 0
+        checkLineas_Post4 = 0
+        checkLineas_Post5 = 0
+        checkLineas_Post6 = 0
     End Sub
 
     ''' <summary>
@@ -511,7 +511,7 @@ Partial Public Class frmPacientes
         'Escaneos
         colEscaneo.Text = My.Resources.Recurso.Escaneos
         'Guardar (tratamiento)
-        cmdGuardarTatamiento.Text = My.Resources.Recurso.Guardar
+        cmdGuardarTratamiento.Text = My.Resources.Recurso.Guardar
         'Eliminar (tratamiento)
         cmdEliminarTratamiento.Text = My.Resources.Recurso.Eliminar
         'No asistió

@@ -64,7 +64,7 @@ Partial Class frmPacientes
     Friend WithEvents txtLS As System.Windows.Forms.TextBox
     Friend WithEvents Label33 As System.Windows.Forms.Label
     Friend WithEvents cmdEliminarTratamiento As System.Windows.Forms.Button
-    Friend WithEvents cmdGuardarTatamiento As System.Windows.Forms.Button
+    Friend WithEvents cmdGuardarTratamiento As System.Windows.Forms.Button
     Friend WithEvents txtEdad As System.Windows.Forms.TextBox
     Friend WithEvents lblEdad As System.Windows.Forms.Label
     Friend WithEvents txtProvincia As System.Windows.Forms.TextBox

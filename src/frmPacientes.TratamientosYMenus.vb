@@ -97,7 +97,7 @@ Partial Public Class frmPacientes
     ''' Registers the treatment page as the selected history's treatment or, when the history has
     ''' one, writes the page over it.
     ''' </summary>
-    Private Sub cmdGuardarTatamiento_Click(sender As Object, e As EventArgs) Handles cmdGuardarTatamiento.Click
+    Private Sub cmdGuardarTratamiento_Click(sender As Object, e As EventArgs) Handles cmdGuardarTratamiento.Click
 
         If idPaciente = 0 Then
             MsgBox(Recurso.Debe_seleccionar_un_paciente_antes_de_guardar_tratamiento, MsgBoxStyle.Exclamation)

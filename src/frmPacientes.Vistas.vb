@@ -28,7 +28,7 @@ Partial Public Class frmPacientes
             ' view. Both the pre and the post images are always built below.
             mostrarLectura.tipoLectura = cmdAddPre4.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Pre4 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Pre4 <> 0)
 
             ' Each half is drawn with its own button's tag, so pre and post may be different chart
             ' types. A tag outside the four known ones, including an unset one, leaves that image
@@ -48,7 +48,7 @@ Partial Public Class frmPacientes
 
             ' Called after every image is assigned, so the chosen view is already filled when the
             ' window shows it.
-            mostrarLectura.visualizarGrafico(checkLienas_Pre4)
+            mostrarLectura.visualizarGrafico(checkLineas_Pre4)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre4.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost4.Text
             mostrarLectura.Show()
@@ -56,7 +56,7 @@ Partial Public Class frmPacientes
     End Sub
 
     ''' <summary>
-    ''' Builds exactly the same images as picPre4_Click. Only the post tag, checkLienas_Post4 and
+    ''' Builds exactly the same images as picPre4_Click. Only the post tag, checkLineas_Post4 and
     ''' the disabled checkbox for a post fosas reading differ.
     ''' </summary>
     Private Sub picPost4_Click(sender As Object, e As EventArgs) Handles picPost4.Click
@@ -67,7 +67,7 @@ Partial Public Class frmPacientes
 
             mostrarLectura.tipoLectura = cmdAddPost4.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Post4 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Post4 <> 0)
 
             mostrarLectura.picPre1.Image = Me.dibujarParaVistaPrevia(6, cmdAddPre4.Tag, 0, False)
             mostrarLectura.picPost1.Image = Me.dibujarParaVistaPrevia(7, cmdAddPost4.Tag, 0, False)
@@ -79,7 +79,7 @@ Partial Public Class frmPacientes
             mostrarLectura.picPre1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(6, cmdAddPre4.Tag, 1, True)
             mostrarLectura.picPost1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(7, cmdAddPost4.Tag, 1, True)
 
-            mostrarLectura.visualizarGrafico(checkLienas_Post4)
+            mostrarLectura.visualizarGrafico(checkLineas_Post4)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre4.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost4.Text
             mostrarLectura.Show()
@@ -97,7 +97,7 @@ Partial Public Class frmPacientes
 
             mostrarLectura.tipoLectura = cmdAddPre5.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Pre5 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Pre5 <> 0)
 
             mostrarLectura.picPre1.Image = Me.dibujarParaVistaPrevia(8, cmdAddPre5.Tag, 0, False)
             mostrarLectura.picPost1.Image = Me.dibujarParaVistaPrevia(9, cmdAddPost5.Tag, 0, False)
@@ -109,7 +109,7 @@ Partial Public Class frmPacientes
             mostrarLectura.picPre1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(8, cmdAddPre5.Tag, 1, True)
             mostrarLectura.picPost1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(9, cmdAddPost5.Tag, 1, True)
 
-            mostrarLectura.visualizarGrafico(checkLienas_Pre5)
+            mostrarLectura.visualizarGrafico(checkLineas_Pre5)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre5.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost5.Text
             mostrarLectura.Show()
@@ -124,7 +124,7 @@ Partial Public Class frmPacientes
 
             mostrarLectura.tipoLectura = cmdAddPost5.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Post5 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Post5 <> 0)
 
             mostrarLectura.picPre1.Image = Me.dibujarParaVistaPrevia(8, cmdAddPre5.Tag, 0, False)
             mostrarLectura.picPost1.Image = Me.dibujarParaVistaPrevia(9, cmdAddPost5.Tag, 0, False)
@@ -136,7 +136,7 @@ Partial Public Class frmPacientes
             mostrarLectura.picPre1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(8, cmdAddPre5.Tag, 1, True)
             mostrarLectura.picPost1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(9, cmdAddPost5.Tag, 1, True)
 
-            mostrarLectura.visualizarGrafico(checkLienas_Post5)
+            mostrarLectura.visualizarGrafico(checkLineas_Post5)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre5.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost5.Text
             mostrarLectura.Show()
@@ -154,7 +154,7 @@ Partial Public Class frmPacientes
 
             mostrarLectura.tipoLectura = cmdAddPre6.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Pre6 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Pre6 <> 0)
 
             mostrarLectura.picPre1.Image = Me.dibujarParaVistaPrevia(10, cmdAddPre6.Tag, 0, False)
             mostrarLectura.picPost1.Image = Me.dibujarParaVistaPrevia(11, cmdAddPost6.Tag, 0, False)
@@ -166,7 +166,7 @@ Partial Public Class frmPacientes
             mostrarLectura.picPre1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(10, cmdAddPre6.Tag, 1, True)
             mostrarLectura.picPost1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(11, cmdAddPost6.Tag, 1, True)
 
-            mostrarLectura.visualizarGrafico(checkLienas_Pre6)
+            mostrarLectura.visualizarGrafico(checkLineas_Pre6)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre6.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost6.Text
             mostrarLectura.Show()
@@ -181,7 +181,7 @@ Partial Public Class frmPacientes
 
             mostrarLectura.tipoLectura = cmdAddPost6.Tag
             mostrarLectura.nombrePaciente = lblPacienteSeleccionado.Text
-            mostrarLectura.chkLineas.Checked = (checkLienas_Post6 <> 0)
+            mostrarLectura.chkLineas.Checked = (checkLineas_Post6 <> 0)
 
             mostrarLectura.picPre1.Image = Me.dibujarParaVistaPrevia(10, cmdAddPre6.Tag, 0, False)
             mostrarLectura.picPost1.Image = Me.dibujarParaVistaPrevia(11, cmdAddPost6.Tag, 0, False)
@@ -193,7 +193,7 @@ Partial Public Class frmPacientes
             mostrarLectura.picPre1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(10, cmdAddPre6.Tag, 1, True)
             mostrarLectura.picPost1_Lineas_Fondo_Blanco.Image = Me.dibujarParaVistaPrevia(11, cmdAddPost6.Tag, 1, True)
 
-            mostrarLectura.visualizarGrafico(checkLienas_Post6)
+            mostrarLectura.visualizarGrafico(checkLineas_Post6)
             mostrarLectura.lblHoraPre1.Text = lblHoraPre6.Text
             mostrarLectura.lblHoraPost1.Text = lblHoraPost6.Text
             mostrarLectura.Show()

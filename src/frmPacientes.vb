@@ -99,17 +99,17 @@ Partial Public Class frmPacientes
     ''' at 0. Code that picks one by slot number must pair Pre and Post with the same digit. A new
     ''' slot needs both fields.
     ''' </summary>
-    Public checkLienas_Pre1 As Integer
-    Public checkLienas_Post1 As Integer
-    Public checkLienas_Pre2 As Integer
-    Public checkLienas_Post2 As Integer
-    Public checkLienas_Pre3 As Integer
-    Public checkLienas_Post3 As Integer
-    Public checkLienas_Pre4 As Integer
-    Public checkLienas_Post4 As Integer
-    Public checkLienas_Pre5 As Integer
-    Public checkLienas_Post5 As Integer
-    Public checkLienas_Pre6 As Integer
-    Public checkLienas_Post6 As Integer
+    Public checkLineas_Pre1 As Integer
+    Public checkLineas_Post1 As Integer
+    Public checkLineas_Pre2 As Integer
+    Public checkLineas_Post2 As Integer
+    Public checkLineas_Pre3 As Integer
+    Public checkLineas_Post3 As Integer
+    Public checkLineas_Pre4 As Integer
+    Public checkLineas_Post4 As Integer
+    Public checkLineas_Pre5 As Integer
+    Public checkLineas_Post5 As Integer
+    Public checkLineas_Pre6 As Integer
+    Public checkLineas_Post6 As Integer
 
 End Class

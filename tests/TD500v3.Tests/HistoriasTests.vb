@@ -91,13 +91,13 @@ Public Class HistoriasTests
             Guardar(f, f.cmdGuardarLecturas)
             f.txtOCC.Text = "C1"
             f.cboTipoTratamiento.SelectedIndex = 1
-            Assert.Equal(Avisos(Recurso.Confirma_registrar_tratamiento, Recurso.El_tratamiento_fue_registroado_correctamente), Guardar(f, f.cmdGuardarTatamiento))
+            Assert.Equal(Avisos(Recurso.Confirma_registrar_tratamiento, Recurso.El_tratamiento_fue_registroado_correctamente), Guardar(f, f.cmdGuardarTratamiento))
             Reelegir(f)
             Assert.Equal("C1", f.txtOCC.Text)
             Assert.Equal(1, f.cboTipoTratamiento.SelectedIndex)
             Assert.Equal(Recurso.Listado, f.lstDatos.Items(0).SubItems(1).Text)
             f.txtOCC.Text = "C2"
-            Assert.Equal(Avisos(Recurso.Confirma_modificar_los_datos_del_tratamiento_seleccionado, Recurso.Tratamiento_modificado_correctamente), Guardar(f, f.cmdGuardarTatamiento))
+            Assert.Equal(Avisos(Recurso.Confirma_modificar_los_datos_del_tratamiento_seleccionado, Recurso.Tratamiento_modificado_correctamente), Guardar(f, f.cmdGuardarTratamiento))
             Reelegir(f)
             Assert.Equal("C2", f.txtOCC.Text)
             Assert.Equal(1, Contar("Tratamientos"))
@@ -110,7 +110,7 @@ Public Class HistoriasTests
             Registrar(f)
             Responder(Sub() Pulsar(f.cmdEscaneoTotal), DialogResult.OK)
             Guardar(f, f.cmdGuardarLecturas)
-            Guardar(f, f.cmdGuardarTatamiento)
+            Guardar(f, f.cmdGuardarTratamiento)
             Responder(Sub() Pulsar(f.cmdEliminarHC), DialogResult.Yes)
             Assert.Empty(f.lstDatos.Items)
             Assert.Equal("", f.cmdAddPre1.Tag)
@@ -126,11 +126,11 @@ Public Class HistoriasTests
     Public Sub Cada_negativa_se_muestra_una_vez()
         Using f = VentanaNueva()
             Dim vistos As New List(Of String)
-            For Each boton In {f.cmdGuardarLecturas, f.cmdGuardarTatamiento, f.cmdEscaneoTotal, f.cmdEliminarHC}
+            For Each boton In {f.cmdGuardarLecturas, f.cmdGuardarTratamiento, f.cmdEscaneoTotal, f.cmdEliminarHC}
                 vistos.AddRange(Responder(Sub() Pulsar(boton), DialogResult.OK))
             Next
             Registrar(f)
-            vistos.AddRange(Responder(Sub() Pulsar(f.cmdGuardarTatamiento), DialogResult.OK))
+            vistos.AddRange(Responder(Sub() Pulsar(f.cmdGuardarTratamiento), DialogResult.OK))
             ' A history as main() leaves one older than a day: closed.
             Using conexion As New SQLiteConnection(stringConexionSQL)
                 conexion.Open()
@@ -143,7 +143,7 @@ Public Class HistoriasTests
             idPacienteSeleccionado = 1
             Responder(AddressOf f.mnuOpen.PerformClick, DialogResult.OK)
             f.lstDatos.Items(0).Selected = True
-            For Each boton In {f.cmdGuardarTatamiento, f.cmdEliminarHC}
+            For Each boton In {f.cmdGuardarTratamiento, f.cmdEliminarHC}
                 vistos.AddRange(Responder(Sub() Pulsar(boton), DialogResult.OK))
             Next
             vistos.AddRange(Responder(Sub() Pulsar(f.cmdGuardarLecturas), DialogResult.Yes, DialogResult.No))
