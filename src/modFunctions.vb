@@ -538,10 +538,9 @@ Partial Module modFunctions
             conexion.Open()
             ' ExecuteScalar gives Nothing when no row matches, and CStr turns that into an empty
             ' string. So a missing record and an empty stored value both come back as "<<error>>".
-            ' A NULL column value makes CStr throw and ends in the generic catch; the Finally
-            ' closes the connection on that path too.
+            ' A NULL column value makes CStr throw and ends in the generic catch. The Finally
+            ' closes the connection on every path.
             resultado = CStr(comando.ExecuteScalar())
-            conexion.Close()
 
             If resultado = "" Then
                 resultado = "<<error>>"
